@@ -275,6 +275,49 @@ Partial Public Class DatosMaestros
             MessageBox.Show(ex.Message)
         End Try
     End Function
+
+    Private Function GetAdapterMunicipio() As OleDbDataAdapter
+        Dim da As New OleDbDataAdapter
+        Dim sqlSelect As New OleDbCommand
+        Dim sqlInsert As New OleDbCommand
+        Dim sqlUpdate As New OleDbCommand
+        Dim sqlDelete As New OleDbCommand
+
+        sqlSelect.CommandText = "SELECT C_PROVINCIA, C_MUNICIPIO, D_MUNICIPIO FROM DIPA_MUNICIPIOS ORDER BY C_PROVINCIA, C_MUNICIPIO"
+        sqlSelect.Connection = conn
+
+        sqlInsert.CommandText = "INSERT INTO DIPA_MUNICIPIOS(C_PROVINCIA, C_MUNICIPIO, D_MUNICIPIO) VALUES (?, ?, ?)"
+        sqlInsert.Connection = conn
+        sqlInsert.Parameters.Add(New OleDbParameter("C_PROVINCIA", OleDbType.SmallInt, 0, "C_PROVINCIA"))
+        sqlInsert.Parameters.Add(New OleDbParameter("C_MUNICIPIO", OleDbType.SmallInt, 0, "C_MUNICIPIO"))
+        sqlInsert.Parameters.Add(New OleDbParameter("D_MUNICIPIO", OleDbType.VarWChar, 100, "D_MUNICIPIO"))
+
+        sqlUpdate.CommandText = "UPDATE DIPA_MUNICIPIOS SET C_PROVINCIA = ?, C_MUNICIPIO = ?, D_MUNICIPIO = ? " & _
+                                "WHERE (C_PROVINCIA = ?) AND (C_MUNICIPIO = ?) AND (D_MUNICIPIO = ? OR ? IS NULL AND D_MUNICIPIO IS NULL)"
+        sqlUpdate.Connection = conn
+        sqlUpdate.Parameters.Add(New OleDbParameter("C_PROVINCIA", OleDbType.SmallInt, 0, "C_PROVINCIA"))
+        sqlUpdate.Parameters.Add(New OleDbParameter("C_MUNICIPIO", OleDbType.SmallInt, 0, "C_MUNICIPIO"))
+        sqlUpdate.Parameters.Add(New OleDbParameter("D_MUNICIPIO", OleDbType.VarWChar, 100, "D_MUNICIPIO"))
+        sqlUpdate.Parameters.Add(New OleDbParameter("Original_C_PROVINCIA", OleDbType.SmallInt, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "C_PROVINCIA", System.Data.DataRowVersion.Original, Nothing))
+        sqlUpdate.Parameters.Add(New OleDbParameter("Original_C_MUNICIPIO", OleDbType.SmallInt, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "C_MUNICIPIO", System.Data.DataRowVersion.Original, Nothing))
+        sqlUpdate.Parameters.Add(New OleDbParameter("Original_D_MUNICIPIO", OleDbType.VarWChar, 100, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "D_MUNICIPIO", System.Data.DataRowVersion.Original, Nothing))
+        sqlUpdate.Parameters.Add(New OleDbParameter("Original_D_MUNICIPIO1", OleDbType.VarWChar, 100, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "D_MUNICIPIO", System.Data.DataRowVersion.Original, Nothing))
+
+        sqlDelete.CommandText = "DELETE FROM DIPA_MUNICIPIOS " & _
+                                "WHERE (C_PROVINCIA = ?) AND (C_MUNICIPIO = ?) AND (D_MUNICIPIO = ? OR ? IS NULL AND D_MUNICIPIO IS NULL)"
+        sqlDelete.Connection = conn
+        sqlDelete.Parameters.Add(New OleDbParameter("Original_C_PROVINCIA", OleDbType.SmallInt, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "C_PROVINCIA", System.Data.DataRowVersion.Original, Nothing))
+        sqlDelete.Parameters.Add(New OleDbParameter("Original_C_MUNICIPIO", OleDbType.SmallInt, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "C_MUNICIPIO", System.Data.DataRowVersion.Original, Nothing))
+        sqlDelete.Parameters.Add(New OleDbParameter("Original_D_MUNICIPIO", OleDbType.VarWChar, 100, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "D_MUNICIPIO", System.Data.DataRowVersion.Original, Nothing))
+        sqlDelete.Parameters.Add(New OleDbParameter("Original_D_MUNICIPIO1", OleDbType.VarWChar, 100, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "D_MUNICIPIO", System.Data.DataRowVersion.Original, Nothing))
+
+        da.SelectCommand = sqlSelect
+        da.InsertCommand = sqlInsert
+        da.UpdateCommand = sqlUpdate
+        da.DeleteCommand = sqlDelete
+
+        Return da
+    End Function
 #End Region
 
 #Region "Provincias"
@@ -292,6 +335,45 @@ Partial Public Class DatosMaestros
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
+    End Function
+
+    Private Function GetAdapterProvincia() As OleDbDataAdapter
+        Dim da As New OleDbDataAdapter
+        Dim sqlSelect As New OleDbCommand
+        Dim sqlInsert As New OleDbCommand
+        Dim sqlUpdate As New OleDbCommand
+        Dim sqlDelete As New OleDbCommand
+
+        sqlSelect.CommandText = "SELECT C_PROVINCIA, D_PROVINCIA FROM DIPA_PROVINCIAS ORDER BY C_PROVINCIA"
+        sqlSelect.Connection = conn
+
+        sqlInsert.CommandText = "INSERT INTO DIPA_PROVINCIAS(C_PROVINCIA, D_PROVINCIA) VALUES (?, ?)"
+        sqlInsert.Connection = conn
+        sqlInsert.Parameters.Add(New OleDbParameter("C_PROVINCIA", OleDbType.SmallInt, 0, "C_PROVINCIA"))
+        sqlInsert.Parameters.Add(New OleDbParameter("D_PROVINCIA", OleDbType.VarWChar, 50, "D_PROVINCIA"))
+
+        sqlUpdate.CommandText = "UPDATE DIPA_PROVINCIAS SET C_PROVINCIA = ?, D_PROVINCIA = ? " & _
+                                "WHERE (C_PROVINCIA = ?) AND (D_PROVINCIA = ? OR ? IS NULL AND D_PROVINCIA IS NULL)"
+        sqlUpdate.Connection = conn
+        sqlUpdate.Parameters.Add(New OleDbParameter("C_PROVINCIA", OleDbType.SmallInt, 0, "C_PROVINCIA"))
+        sqlUpdate.Parameters.Add(New OleDbParameter("D_PROVINCIA", OleDbType.VarWChar, 50, "D_PROVINCIA"))
+        sqlUpdate.Parameters.Add(New OleDbParameter("Original_C_PROVINCIA", OleDbType.SmallInt, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "C_PROVINCIA", System.Data.DataRowVersion.Original, Nothing))
+        sqlUpdate.Parameters.Add(New OleDbParameter("Original_D_PROVINCIA", OleDbType.VarWChar, 50, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "D_PROVINCIA", System.Data.DataRowVersion.Original, Nothing))
+        sqlUpdate.Parameters.Add(New OleDbParameter("Original_D_PROVINCIA1", OleDbType.VarWChar, 50, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "D_PROVINCIA", System.Data.DataRowVersion.Original, Nothing))
+
+        sqlDelete.CommandText = "DELETE FROM DIPA_PROVINCIAS " & _
+                                "WHERE (C_PROVINCIA = ?) AND (D_PROVINCIA = ? OR ? IS NULL AND D_PROVINCIA IS NULL)"
+        sqlDelete.Connection = conn
+        sqlDelete.Parameters.Add(New OleDbParameter("Original_C_PROVINCIA", OleDbType.SmallInt, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "C_PROVINCIA", System.Data.DataRowVersion.Original, Nothing))
+        sqlDelete.Parameters.Add(New OleDbParameter("Original_D_PROVINCIA", OleDbType.VarWChar, 50, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "D_PROVINCIA", System.Data.DataRowVersion.Original, Nothing))
+        sqlDelete.Parameters.Add(New OleDbParameter("Original_D_PROVINCIA1", OleDbType.VarWChar, 50, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "D_PROVINCIA", System.Data.DataRowVersion.Original, Nothing))
+
+        da.SelectCommand = sqlSelect
+        da.InsertCommand = sqlInsert
+        da.UpdateCommand = sqlUpdate
+        da.DeleteCommand = sqlDelete
+
+        Return da
     End Function
 #End Region
 

@@ -6,6 +6,11 @@ Partial Public Class DatosMaestros
 
     Private conn As OleDbConnection
 
+    Public Sub New()
+        Dim oConn As New Conexion()
+        conn = oConn.conn
+    End Sub
+
 #Region " Municipios del Azucar "
 
     Private Function GetAdapterMunicipioAzucar() As OleDbDataAdapter

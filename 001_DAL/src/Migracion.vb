@@ -4,6 +4,35 @@ Partial Public Class Migracion
 
     Private conn As OleDbConnection
 
+    ''' <summary>
+    ''' Version of the database this object reads, for example "8.6"; empty means the current
+    ''' layout.
+    ''' </summary>
+    Public Version As String
+
+    Public Sub New(ByVal rutaBaseDatos As String, ByVal versionBaseDatos As String)
+        Dim oConn As New Conexion(rutaBaseDatos)
+        conn = oConn.conn
+        Version = versionBaseDatos
+    End Sub
+
+    ''' <summary>
+    ''' The number before the first point of the version ("8" in "8.6", -1 in "-1"); 0 when the
+    ''' version is empty.
+    ''' </summary>
+    Private Function ObtenerPrimerDigitoVersion(ByVal versionBaseDatos As String) As Integer
+        Return CInt(Val(versionBaseDatos.Split("."c)(0)))
+    End Function
+
+    ''' <summary>
+    ''' The number after the first point of the version ("6" in "8.6.2"); -1 when there is none.
+    ''' </summary>
+    Private Function ObtenerSegundoDigitoVersion(ByVal versionBaseDatos As String) As Integer
+        Dim partes() As String = versionBaseDatos.Split("."c)
+        If partes.Length < 2 Then Return -1
+        Return CInt(Val(partes(1)))
+    End Function
+
     '--------------------------------------------------------------------
     '   Obtiene el controlador de datos para las solicitudes
     '--------------------------------------------------------------------

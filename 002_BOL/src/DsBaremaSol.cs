@@ -1,0 +1,6 @@
+namespace BOL
+{
+    public class DsBaremaSol : System.Data.DataSet
+    {
+    }
+}

@@ -1,0 +1,6 @@
+namespace BOL
+{
+    public class dsAlegaciones : System.Data.DataSet
+    {
+    }
+}

@@ -1,0 +1,6 @@
+namespace BOL
+{
+    public class dsAnexo3SP : System.Data.DataSet
+    {
+    }
+}

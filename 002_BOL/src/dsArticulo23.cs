@@ -1,0 +1,6 @@
+namespace BOL
+{
+    public class dsArticulo23 : System.Data.DataSet
+    {
+    }
+}

@@ -1,0 +1,6 @@
+namespace BOL
+{
+    public class dsBalanceTipoSolicitud : System.Data.DataSet
+    {
+    }
+}

@@ -1,0 +1,6 @@
+namespace BOL
+{
+    public class dsComparativaCantidad : System.Data.DataSet
+    {
+    }
+}

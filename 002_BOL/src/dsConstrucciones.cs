@@ -1,0 +1,6 @@
+namespace BOL
+{
+    public class dsConstrucciones : System.Data.DataSet
+    {
+    }
+}

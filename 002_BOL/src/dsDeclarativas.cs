@@ -1,0 +1,6 @@
+namespace BOL
+{
+    public class dsDeclarativas : System.Data.DataSet
+    {
+    }
+}

@@ -1,0 +1,6 @@
+namespace BOL
+{
+    public class dsDeclarativasSolicitud : System.Data.DataSet
+    {
+    }
+}

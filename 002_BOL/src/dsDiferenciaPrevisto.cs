@@ -1,0 +1,6 @@
+namespace BOL
+{
+    public class dsDiferenciaPrevisto : System.Data.DataSet
+    {
+    }
+}

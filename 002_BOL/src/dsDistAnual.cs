@@ -1,0 +1,6 @@
+namespace BOL
+{
+    public class dsDistAnual : System.Data.DataSet
+    {
+    }
+}

@@ -1,0 +1,6 @@
+namespace BOL
+{
+    public class dsDocSolicitud : System.Data.DataSet
+    {
+    }
+}

@@ -1,0 +1,6 @@
+namespace BOL
+{
+    public class dsEmpleo : System.Data.DataSet
+    {
+    }
+}

@@ -1,0 +1,6 @@
+namespace BOL
+{
+    public class dsEpigrafesCalculado : System.Data.DataSet
+    {
+    }
+}

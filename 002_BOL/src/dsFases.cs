@@ -1,0 +1,6 @@
+namespace BOL
+{
+    public class dsFases : System.Data.DataSet
+    {
+    }
+}

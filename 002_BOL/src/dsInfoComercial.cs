@@ -1,0 +1,6 @@
+namespace BOL
+{
+    public class dsInfoComercial : System.Data.DataSet
+    {
+    }
+}

@@ -1,0 +1,6 @@
+namespace BOL
+{
+    public class dsInfoGeneral : System.Data.DataSet
+    {
+    }
+}

@@ -1,0 +1,6 @@
+namespace BOL
+{
+    public class dsInfoTecnica : System.Data.DataSet
+    {
+    }
+}

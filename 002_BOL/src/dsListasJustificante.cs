@@ -1,0 +1,6 @@
+namespace BOL
+{
+    public class dsListasJustificante : System.Data.DataSet
+    {
+    }
+}

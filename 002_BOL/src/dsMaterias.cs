@@ -1,0 +1,6 @@
+namespace BOL
+{
+    public class dsMaterias : System.Data.DataSet
+    {
+    }
+}

@@ -1,0 +1,6 @@
+namespace BOL
+{
+    public class dsModeloIC03 : System.Data.DataSet
+    {
+    }
+}

@@ -1,0 +1,6 @@
+namespace BOL
+{
+    public class dsRegistro : System.Data.DataSet
+    {
+    }
+}

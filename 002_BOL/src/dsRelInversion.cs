@@ -1,0 +1,6 @@
+namespace BOL
+{
+    public class dsRelInversion : System.Data.DataSet
+    {
+    }
+}

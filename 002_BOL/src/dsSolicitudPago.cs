@@ -1,0 +1,10 @@
+namespace BOL
+{
+    public class dsSolicitudPago : System.Data.DataSet
+    {
+        public dsSolicitudPago()
+        {
+            this.Tables.Add("PATCD_SOLICITUDES_PAGO");
+        }
+    }
+}

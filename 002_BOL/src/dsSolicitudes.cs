@@ -1,0 +1,10 @@
+namespace BOL
+{
+    public class dsSolicitudes : System.Data.DataSet
+    {
+        public dsSolicitudes()
+        {
+            this.Tables.Add("PATCD_SOLICITUDES");
+        }
+    }
+}

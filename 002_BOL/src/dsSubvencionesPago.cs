@@ -1,0 +1,6 @@
+namespace BOL
+{
+    public class dsSubvencionesPago : System.Data.DataSet
+    {
+    }
+}

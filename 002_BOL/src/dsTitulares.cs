@@ -1,0 +1,6 @@
+namespace BOL
+{
+    public class dsTitulares : System.Data.DataSet
+    {
+    }
+}
