@@ -255,8 +255,35 @@ Partial Public Class DatosMaestros
         sqlSELECT.Parameters.Add(New OleDbParameter("IDSOLICITUD", cd_tipo_solicitud))
         sqlSELECT.Parameters.Add(New OleDbParameter("CD_DECRETO", cd_decreto))
 
+        sqlINSERT.CommandText = "INSERT INTO PATCR_BALANCES_TIPO_SOLICITUD(CD_DECRETO, CD_MODELO, CD_PLANTILLA, " & _
+        "CD_TIPO_SOLICITUD, FH_CREACION, FH_DEROGACION, ID_BALANCE_TIPO_SOL, NU_ORDEN, TX_DESCRIPCION) " & _
+        "VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)"
+        sqlINSERT.Connection = conn
+        sqlUPDATE.CommandText = "UPDATE PATCR_BALANCES_TIPO_SOLICITUD SET CD_DECRETO = ?, CD_MODELO = ?, CD_PLANTILLA = ?, " & _
+        "CD_TIPO_SOLICITUD = ?, FH_CREACION = ?, FH_DEROGACION = ?, ID_BALANCE_TIPO_SOL = ?, NU_ORDEN = ?, TX_DESCRIPCION = ? " & _
+        "WHERE (ID_BALANCE_TIPO_SOL = ?)"
+        sqlUPDATE.Connection = conn
+        For Each cmd As OleDbCommand In New OleDbCommand() {sqlINSERT, sqlUPDATE}
+            cmd.Parameters.Add(New OleDbParameter("CD_DECRETO", OleDbType.Integer, 0, "CD_DECRETO"))
+            cmd.Parameters.Add(New OleDbParameter("CD_MODELO", OleDbType.VarWChar, 6, "CD_MODELO"))
+            cmd.Parameters.Add(New OleDbParameter("CD_PLANTILLA", OleDbType.SmallInt, 0, "CD_PLANTILLA"))
+            cmd.Parameters.Add(New OleDbParameter("CD_TIPO_SOLICITUD", OleDbType.Integer, 0, "CD_TIPO_SOLICITUD"))
+            cmd.Parameters.Add(New OleDbParameter("FH_CREACION", OleDbType.DBDate, 0, "FH_CREACION"))
+            cmd.Parameters.Add(New OleDbParameter("FH_DEROGACION", OleDbType.DBDate, 0, "FH_DEROGACION"))
+            cmd.Parameters.Add(New OleDbParameter("ID_BALANCE_TIPO_SOL", OleDbType.Integer, 0, "ID_BALANCE_TIPO_SOL"))
+            cmd.Parameters.Add(New OleDbParameter("NU_ORDEN", OleDbType.Integer, 0, "NU_ORDEN"))
+            cmd.Parameters.Add(New OleDbParameter("TX_DESCRIPCION", OleDbType.VarWChar, 0, "TX_DESCRIPCION"))
+        Next
+        sqlUPDATE.Parameters.Add(New OleDbParameter("Original_ID_BALANCE_TIPO_SOL", OleDbType.Integer, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "ID_BALANCE_TIPO_SOL", System.Data.DataRowVersion.Original, Nothing))
+        sqlDELETE.CommandText = "DELETE FROM PATCR_BALANCES_TIPO_SOLICITUD WHERE (ID_BALANCE_TIPO_SOL = ?)"
+        sqlDELETE.Connection = conn
+        sqlDELETE.Parameters.Add(New OleDbParameter("Original_ID_BALANCE_TIPO_SOL", OleDbType.Integer, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "ID_BALANCE_TIPO_SOL", System.Data.DataRowVersion.Original, Nothing))
+
         ' Mapear los comandos al objeto Adapter.
         da.SelectCommand = sqlSELECT
+        da.InsertCommand = sqlINSERT
+        da.UpdateCommand = sqlUPDATE
+        da.DeleteCommand = sqlDELETE
 
         Return (da)
     End Function
