@@ -70,17 +70,18 @@ Public Module BaseDatosPrueba
     ''' Saves a new row through guardar, reads it back through obtener, then changes it and saves
     ''' and reads it again.
     ''' </summary>
-    Public Sub ComprobarGuardarYLeer(ByVal obtener As Func(Of DataSet), ByVal guardar As Func(Of DataSet, Boolean))
+    Public Sub ComprobarGuardarYLeer(ByVal obtener As Func(Of DataSet), ByVal guardar As Func(Of DataSet, Boolean), Optional ByVal columnaCambiada As String = Nothing)
         Dim ds As DataSet = obtener()
         Dim fila As DataRow = RellenarFila(ds.Tables(0), 3)
         Assert.True(guardar(ds), String.Join(" ", Mensajes))
         ds = obtener()
         Assert.Equal(1, ds.Tables(0).Rows.Count)
         Assert.Equal(Valores(fila), Valores(ds.Tables(0).Rows(0)))
-        Dim columna As DataColumn = ds.Tables(0).Columns.Cast(Of DataColumn).Last(Function(c) c.DataType Is GetType(String))
-        ds.Tables(0).Rows(0)(columna) = "Cambiado"
-        Assert.True(guardar(ds))
-        Assert.Equal("Cambiado", obtener().Tables(0).Rows(0)(columna.ColumnName))
+        If columnaCambiada Is Nothing Then columnaCambiada = ds.Tables(0).Columns.Cast(Of DataColumn).OrderBy(Function(c) c.DataType Is GetType(String)).Last().ColumnName
+        Dim columna As DataColumn = ds.Tables(0).Columns(columnaCambiada)
+        ds.Tables(0).Rows(0)(columna) = If(columna.DataType Is GetType(String), "Cambiado", Convert.ChangeType(9, columna.DataType))
+        Assert.True(guardar(ds), String.Join(" ", Mensajes))
+        Assert.Equal(Valores(ds.Tables(0).Rows(0)), Valores(obtener().Tables(0).Rows(0)))
     End Sub
 
     ''' <summary>
