@@ -93,3 +93,58 @@ Public Class SolicitudesPruebas
     End Sub
 
 End Class
+
+Public Class SolicitudesDocumentosPruebas
+
+    Private Const Datos As String = _
+        "INSERT INTO PATCD_SOLICITUDES (ID_SOLICITUD, CD_TIPO_SOLICITUD, CD_DECRETO, TX_NOMBRE_SOLICITANTE, CD_PROVINCIA, CD_MUNICIPIO, CD_PROVINCIA_REP, CD_MUNICIPIO_REP, CD_PROVINCIA_INV, CD_MUNICIPIO_INV, CD_SECTOR, NU_EMPLEADOS) VALUES (1, 1, 10, 'Bodegas', 22, 1, 22, 1, 22, 1, 3, 4);" & _
+        "INSERT INTO DIPA_PROVINCIAS (C_PROVINCIA, D_PROVINCIA) VALUES (22, 'Huesca');" & _
+        "INSERT INTO DIPA_MUNICIPIOS (C_PROVINCIA, C_MUNICIPIO, D_MUNICIPIO) VALUES (22, 1, 'Ainsa');" & _
+        "INSERT INTO PATC_SECTORES (C_SECTOR_P, D_SECTOR_P) VALUES (3, 'Vino');" & _
+        "INSERT INTO PATCD_MODELOS_BALANCE (CD_MODELO, DS_MODELO) VALUES ('M1', 'Normal');" & _
+        "INSERT INTO PATCD_PLANTILLAS_BALANCE (CD_MODELO, CD_PLANTILLA, DS_PLANTILLA) VALUES ('M1', 1, 'Plantilla');" & _
+        "INSERT INTO PATCD_EPIGRAFES_BALANCE (CD_MODELO, CD_PLANTILLA, CD_EPIGRAFE, DS_EPIGRAFE, LG_ACTIVO) VALUES ('M1', 1, 'A1', 'Activo fijo', 1);" & _
+        "INSERT INTO PATCR_BALANCES_CUENTA (ID_SOLICITUD, CD_MODELO, CD_PLANTILLA, CD_EPIGRAFE, LG_ACTIVO, NU_AGNO_1) VALUES (1, 'M1', 1, 'A1', 1, 100);" & _
+        "INSERT INTO PATCD_EPIGRAFES_CALCULADO (CD_MODELO, CD_PLANTILLA, CD_EPIGRAFE, CD_CODEPIGRAFE) VALUES ('M1', 1, 'A1', 'A2');" & _
+        "INSERT INTO PATCD_EPIGRAFES_TRABAJO (CD_EPIGRAFE, DS_EPIGRAFE, NU_NIVEL) VALUES ('E1', 'Obra', 1);" & _
+        "INSERT INTO PATCR_CONSTRUCCIONES (ID_SOLICITUD, CD_EPIGRAFE, LG_ECOLOGICO, NU_ANTES_INVERSION, NU_DESPUES_INVERSION) VALUES (1, 'E1', 0, 10, 25);" & _
+        "INSERT INTO PATCD_CONCEPTOS_RESUMEN (ID_CONCEPTO, CD_TIPO_SOLICITUD, CD_DECRETO, DS_EPIGRAFE) VALUES (1, 1, 10, 'Maquinaria');" & _
+        "INSERT INTO PATCR_RESUMEN_INVERSION (ID_CONCEPTO, ID_SOLICITUD, LG_ECOLOGICO, NU_SOLICITADO) VALUES (1, 1, 0, 500);" & _
+        "INSERT INTO PATCD_DECLARATIVAS (ID_DECLARATIVA, DS_DECLARATIVA) VALUES (1, 'Declaro');" & _
+        "INSERT INTO PATCR_DECLARATIVAS_SOLICITUD (ID_DECLARATIVA, ID_SOLICITUD, LG_DECLARATIVA) VALUES (1, 1, 1);" & _
+        "INSERT INTO PATCP_CRITERIOS_BARE (ID_CRITERIO, DS_CRITERIO) VALUES (1, 'Empleo');" & _
+        "INSERT INTO PATCR_BAREMA_SOL (ID_SOLICITUD, ID_CRITERIO, LG_CRITERIO, NU_PUNTOS) VALUES (1, 1, 1, 5);"
+
+    <Fact>
+    Public Sub DaLosDatosDeLosDocumentosDeLaSolicitud()
+        CrearBaseDatos(Datos)
+        Dim s As New DAL.Solicitudes()
+        Assert.Equal("Bodegas", s.ObtenerSolicitudReport(1, 1).Tables(0).Rows(0)("TX_NOMBRE_SOLICITANTE"))
+        Dim word As DataRow = s.ObtenerSolicitudWord(1).Tables(0).Rows(0)
+        Assert.Equal("Ainsa", word("D_MUNICIPIO_INV"))
+        Assert.Equal("Vino", word("D_SECTOR_P"))
+        Assert.Equal(100.0, s.ObtenerBalanceWord(1, "M1", "1").Tables(0).Rows(0)("NU_AGNO_1"))
+        Assert.Equal("Activo fijo", s.ObtenerBalanceEstructura("M1", 1).Tables(0).Rows(0)("DS_EPIGRAFE"))
+        Assert.Equal(15.0, s.ObtenerConstruccionesWord(1, 0).Tables(0).Rows(0)("PARTE_AFECTADA"))
+        Assert.Equal("Maquinaria", s.ObtenerResumenInversionesWord(1, 0).Tables(0).Rows(0)("DS_EPIGRAFE"))
+        Assert.Equal("Declaro", s.ObtenerDeclarativasReport(1).Tables(0).Rows(0)("DS_DECLARATIVA"))
+        Assert.Equal("Empleo", s.ObtenerDatosCriteriosValoracionReport(1).Tables(0).Rows(0)("DS_CRITERIO"))
+        Assert.Equal("Obra", s.ObtenerEpigrafesTrabajo().Tables(0).Rows(0)("DS_EPIGRAFE"))
+        Assert.Equal("A2", s.ObtenerEpigrafeCalculado("M1", 1).Tables(0).Rows(0)("CD_CODEPIGRAFE"))
+        Assert.Equal("Maquinaria", s.ObtenerConceptosResumen(1, 10).Tables(0).Rows(0)("DS_EPIGRAFE"))
+    End Sub
+
+    <Fact>
+    Public Sub GeneraLaSolicitudYSuAnexoI()
+        CrearBaseDatos(Datos)
+        Dim s As New DAL.Solicitudes()
+        Dim generada As DataSet = s.ObtenerGeneracionSolicitud(1, 1)
+        Assert.Equal("Bodegas", generada.Tables("PATCD_SOLICITUDES").Rows(0)("TX_NOMBRE_SOLICITANTE"))
+        Assert.Single(generada.Tables("PATCR_BALANCES_CUENTA").Rows)
+        Assert.Single(generada.Tables("PATCR_CONSTRUCCIONES").Rows)
+        Assert.Single(generada.Tables("PATCR_DECLARATIVAS_SOLICITUD").Rows)
+        Dim anexo As DataSet = s.ObtenerGeneracionAnexoI(1, 1)
+        Assert.Equal("Bodegas", anexo.Tables("PATCD_SOLICITUDES").Rows(0)("TX_NOMBRE_SOLICITANTE"))
+    End Sub
+
+End Class
