@@ -56,7 +56,7 @@ Partial Public Class SolicitudesPago
                                             ",TX_NVIAC_NOT, TX_NUMER_NOT, TX_BLOQ_NOT,TX_ESCA_NOT, TX_PLAN_NOT, " & _
                                             " TX_PUER_NOT, TX_MOVIL_NOT, TX_KMT, TX_CNUMER, TX_KMT_NOT, TX_CNUMER_NOT) " & _
                                             "VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?,  ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, " & _
-                                       "?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)"
+                                       "?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)"
         ' The insert writes ID_SOLICITUD_PAGO from the row like any other column. The row's key is
         ' never read back from the database, so the DataRow keeps whatever key the caller set
         ' before Update.

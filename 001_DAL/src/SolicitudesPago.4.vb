@@ -219,7 +219,16 @@ Partial Public Class SolicitudesPago
     End Function
 
     Public Sub BorrarSubvenciones(ByVal idSolicitudPago As Integer)
-
+        Dim delCmd As New OleDbCommand()
+        AsignarTransaccion(delCmd, delCmd, delCmd)
+        delCmd.CommandText = "DELETE FROM PATCD_SUBVENCIONES_PAGO WHERE ID_SOLICITUD=?"
+        delCmd.Connection = conn
+        delCmd.Parameters.Add(New OleDbParameter("ID_SOLICITUD", idSolicitudPago))
+        ' Inside a transaction the connection is already open and stays so.
+        Dim abierta As Boolean = conn.State = ConnectionState.Open
+        If Not abierta Then conn.Open()
+        delCmd.ExecuteNonQuery()
+        If Not abierta Then conn.Close()
     End Sub
 
     ''' <summary>
