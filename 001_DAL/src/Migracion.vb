@@ -33,6 +33,29 @@ Partial Public Class Migracion
         Return CInt(Val(partes(1)))
     End Function
 
+    ''' <summary>
+    ''' Reads the applications, or the one given, with the column layout of Version.
+    ''' </summary>
+    Public Function ObtenerSolicitudes(Optional ByVal id_solicitud As Integer = 0) As dsSolicitudes
+        Dim ds As New dsSolicitudes
+        GetAdapterSolicitudes(id_solicitud).Fill(ds.Tables(0))
+        Return ds
+    End Function
+
+    ''' <summary>
+    ''' Inserts the added rows of the first table. Any error is shown and returned as False.
+    ''' </summary>
+    Public Function GuardarSolicitudes(ByVal ds As dsSolicitudes) As Boolean
+        Dim ok As Boolean = False
+        Try
+            GetAdapterSolicitudes().Update(ds, ds.Tables(0).TableName)
+            ok = True
+        Catch ex As Exception
+            Windows.Forms.MessageBox.Show(ex.Message)
+        End Try
+        Return ok
+    End Function
+
     '--------------------------------------------------------------------
     '   Obtiene el controlador de datos para las solicitudes
     '--------------------------------------------------------------------
