@@ -13,7 +13,7 @@ Public Class TransformadorPruebas
         t.RutaXLS = Path.Combine(carpeta, "diseno.txt")
         t.RutaTXT = Path.Combine(carpeta, "salida.txt")
         Assert.Equal("", t.Ejecutar())
-        Return File.ReadAllLines(t.RutaTXT)
+        Return File.ReadAllLines(t.RutaTXT, Text.Encoding.GetEncoding(1252))
     End Function
 
     <Fact>
@@ -31,6 +31,34 @@ Public Class TransformadorPruebas
         Dim fecha1 As String = New Date(2026, 3, 5).ToShortDateString.Replace("/", "")
         Dim fecha2 As String = New Date(2026, 12, 15).ToShortDateString.Replace("/", "")
         Assert.Equal(New String() {"Ana   0042" & "00001234" & fecha1, "Luis  0007" & "-0000500" & fecha2}, lineas)
+    End Sub
+
+    <Fact>
+    Public Sub FormateaTextoMultilineaFechaVaciaYCampoErroneo()
+        Dim xml As String = "<DATOS><NOTAS><TEXTO>  uno" & vbCrLf & "dos</TEXTO><FECHA></FECHA><NUM>5</NUM></NOTAS></DATOS>"
+        Dim diseno As String = "NOTAS" & vbTab & "Inicio" & vbCrLf & _
+            "TEXTO" & vbTab & "1" & vbTab & "12" & vbTab & "texto" & vbTab & "2" & vbCrLf & _
+            "FECHA" & vbTab & "13" & vbTab & "8" & vbTab & "fecha" & vbTab & "3" & vbCrLf & _
+            "NUM" & vbTab & "13" & vbTab & "3" & vbTab & "numero" & vbTab & "1" & vbCrLf & _
+            "FALTA" & vbTab & "16" & vbTab & "3" & vbTab & "no existe" & vbTab & "1" & vbCrLf & vbCrLf
+        Dim linea As String = Convertir(xml, diseno)(0)
+        Assert.Equal("  uno" & ChrW(190) & ChrW(176) & "dos  " & "005" & "ERROR", linea)
+    End Sub
+
+    <Fact>
+    Public Sub UnSegundoEjecutarRepiteLaSalidaYOmiteLasTablasSinDiseno()
+        Dim carpeta As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(carpeta)
+        File.WriteAllText(Path.Combine(carpeta, "datos.xml"), "<DATOS><CLIENTES><NOMBRE>Ana</NOMBRE></CLIENTES><OTRA><X>1</X></OTRA></DATOS>")
+        File.WriteAllText(Path.Combine(carpeta, "diseno.txt"), "CLIENTES" & vbTab & "Inicio" & vbCrLf & "NOMBRE" & vbTab & "1" & vbTab & "5" & vbTab & "nombre" & vbTab & "2" & vbCrLf & vbCrLf)
+        Dim t As New Convertidor.Transformador()
+        t.rutaXML = Path.Combine(carpeta, "datos.xml")
+        t.RutaXLS = Path.Combine(carpeta, "diseno.txt")
+        t.RutaTXT = Path.Combine(carpeta, "salida.txt")
+        For vez As Integer = 1 To 2
+            Assert.Equal("", t.Ejecutar())
+            Assert.Equal(New String() {"Ana  "}, File.ReadAllLines(t.RutaTXT))
+        Next
     End Sub
 
 End Class

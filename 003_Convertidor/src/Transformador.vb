@@ -89,7 +89,7 @@ Public Class Transformador
         Try
 
             For Each tabla In dsOrigen.Tables
-                If Not tablas.Item(tabla.TableName) Is Nothing Then
+                If tablas.Contains(tabla.TableName) Then
                     For Each fila In tabla.Rows
                         linea = ConvierteLinea(fila, tabla.TableName)
                         coleccion.Add(linea)
@@ -180,6 +180,7 @@ Public Class Transformador
 
     Private Function CargaXml(ByVal ruta As String) As String
         Try
+            dsOrigen.Clear()
             dsOrigen.ReadXml(ruta)
             Return ""
         Catch ex As Exception
@@ -198,7 +199,7 @@ Public Class Transformador
         Dim vCaracteres As Int32
         Try
             For i = 0 To tablas.Count - 1
-                tablas.Remove(i)
+                tablas.Remove(1)
             Next
             bFin = False
             While Not bFin
