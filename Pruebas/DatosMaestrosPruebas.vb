@@ -45,6 +45,20 @@ Public Class DatosMaestrosPruebas
     End Sub
 
     <Fact>
+    Public Sub UnCambioSobreDatosYaCambiadosNoSeGuardaYSeAvisa()
+        CrearBaseDatos("INSERT INTO DIPAD_CRAE (CD_CRAE, TX_CRAE) VALUES ('0110', 'Cereales');")
+        Dim dm As New DAL.DatosMaestros()
+        Dim primero As DataSet = dm.ObtenerCRAE()
+        Dim segundo As DataSet = dm.ObtenerCRAE()
+        primero.Tables(0).Rows(0)("TX_CRAE") = "Trigo"
+        Assert.True(dm.GuardarCRAE(primero))
+        segundo.Tables(0).Rows(0)("TX_CRAE") = "Cebada"
+        Assert.False(dm.GuardarCRAE(segundo))
+        Assert.Single(Mensajes)
+        Assert.Equal("Trigo", dm.ObtenerCRAE().Tables(0).Rows(0)("TX_CRAE"))
+    End Sub
+
+    <Fact>
     Public Sub ObtenerDeclarativasDevuelveLasVigentesEnLaFecha()
         CrearBaseDatos()
         Dim dm As New DAL.DatosMaestros()

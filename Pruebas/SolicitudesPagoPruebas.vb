@@ -93,6 +93,8 @@ Public Class SolicitudesPagoDocumentosPruebas
         Assert.Equal("Transferencia", pago("Desc forma de Pago"))
         Assert.Equal("Talleres", pago("Proveedor"))
         Assert.Equal("Obra civil", gaia.Tables("COMPARATIVA").Rows(0)("Descripcion de Grupo"))
+        Assert.Empty(sp.ObtenerGeneracionSPCalidadGAIA(2).Tables)
+        Assert.Single(Mensajes)
     End Sub
 
 End Class
