@@ -4,7 +4,7 @@ Public Class DatosMaestrosPruebas
 
     <Fact>
     Public Sub LeeLasListasDeConsulta()
-        CrearBaseDatos("INSERT INTO PATC_VALORES_DOMINIO (N_DOM, D_VALOR, D_DESC) VALUES ('FORMA_PAGO', '1', 'Transferencia'), ('OTRO', '2', 'Otra');" & _
+        CrearBaseDatos("INSERT INTO PATC_VALORES_DOMINIO (N_DOM, D_VALOR, D_DESC) VALUES ('FORMA_PAGO', '1', 'Transferencia'), ('OTRO', '2', 'Otra'), ('PATC_DECRETOS', '10', 'D10'), ('PATC_DECRETOS', '9', 'D9');" & _
                        "INSERT INTO DIPAD_CRAE (CD_CRAE, TX_CRAE) VALUES ('0110', 'Cereales');" & _
                        "INSERT INTO PATC_SECTORES (C_SECTOR_P, D_SECTOR_P) VALUES (3, 'Vino');" & _
                        "INSERT INTO PATC_FORMAS_JURIDICAS (C_FORMA_JURIDICA, D_FORMA_JURIDICA) VALUES (1, 'Cooperativa');" & _
@@ -17,6 +17,7 @@ Public Class DatosMaestrosPruebas
         Dim combo As DataTable = dm.ObtenerCombo("FORMA_PAGO").Tables(0)
         Assert.Equal(1, combo.Rows.Count)
         Assert.Equal("Transferencia", combo.Rows(0)("D_DESC"))
+        Assert.Equal(New String() {"9", "10"}, dm.ObtenerCombo("PATC_DECRETOS").Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("D_VALOR"))).ToArray())
         Assert.Equal("Cereales", dm.ObtenerDato("DIPAD_CRAE", "TX_CRAE", "CD_CRAE='0110'").Tables(0).Rows(0)(0))
         Assert.Equal("Cereales", dm.ObtenerCRAE().Tables(0).Rows(0)("TX_CRAE"))
         Assert.Equal("Vino", dm.ObtenerSector().Tables(0).Rows(0)("D_SECTOR_P"))
