@@ -5,8 +5,8 @@ Partial Public Class Migracion
     Private conn As OleDbConnection
 
     ''' <summary>
-    ''' Version of the database this object reads, for example "8.6"; empty means the current
-    ''' layout.
+    ''' Version of the database this object reads, for example "8.6". The current database, which
+    ''' is only written to, takes "".
     ''' </summary>
     Public Version As String
 
