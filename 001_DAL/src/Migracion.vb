@@ -5,8 +5,8 @@ Partial Public Class Migracion
     Private conn As OleDbConnection
 
     ''' <summary>
-    ''' Version of the database this object reads, for example "8.6". The current database, which
-    ''' is only written to, takes "".
+    ''' Version of the database this object reads, one digit a character, for example "86" for 8.6
+    ''' or "52"; "-1" is the oldest layout. The current database, which is only written to, takes "".
     ''' </summary>
     Public Version As String
 
@@ -17,20 +17,19 @@ Partial Public Class Migracion
     End Sub
 
     ''' <summary>
-    ''' The number before the first point of the version ("8" in "8.6", -1 in "-1"); 0 when the
-    ''' version is empty.
+    ''' The first character of the version as a number ("8" in "86"), -1 for "-1"; 0 when empty.
     ''' </summary>
     Private Function ObtenerPrimerDigitoVersion(ByVal versionBaseDatos As String) As Integer
-        Return CInt(Val(versionBaseDatos.Split("."c)(0)))
+        If versionBaseDatos = "-1" Then Return -1
+        Return CInt(Val(Left(versionBaseDatos, 1)))
     End Function
 
     ''' <summary>
-    ''' The number after the first point of the version ("6" in "8.6.2"); -1 when there is none.
+    ''' The second character of the version as a number ("6" in "86"); -1 when there is none.
     ''' </summary>
     Private Function ObtenerSegundoDigitoVersion(ByVal versionBaseDatos As String) As Integer
-        Dim partes() As String = versionBaseDatos.Split("."c)
-        If partes.Length < 2 Then Return -1
-        Return CInt(Val(partes(1)))
+        If Len(versionBaseDatos) < 2 Then Return -1
+        Return CInt(Val(versionBaseDatos.Substring(1, 1)))
     End Function
 
     ''' <summary>
