@@ -247,7 +247,7 @@ Partial Public Class Solicitudes
 
         Dim ds As New BOL.dsRelInversion
         Dim da As New OleDbDataAdapter
-        da = GetAdapterRelInversion(idSolicitud, eco, 0)
+        da = GetAdapterRelInversion(idSolicitud, eco, idDescInversion)
         ds.Tables.Add()
         da.Fill(ds.Tables(0))
         Return ds
