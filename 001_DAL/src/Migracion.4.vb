@@ -390,10 +390,10 @@ Partial Public Class Migracion
     End Function
 
     ''' <summary>
-    ''' LG_MINIMIS is read from the table only when the first version digit is 8 or more and the
-    ''' second is 6 or more. In every other case it is returned as 0 under the same name. The
-    ''' second digit is tested only inside the first test, so a first digit of 9 with a second
-    ''' digit of 2 also gets 0.
+    ''' LG_MINIMIS is read from the table only when the first version digit is above 8, or is 8
+    ''' and the second is 6 or more. In every other case it is returned as 0 under the same name.
+    ''' The second digit matters only when the first digit is 8, so a first digit of 9 with a
+    ''' second digit of 2 reads the column.
     ''' </summary>
     Private Function GetAdapterSubvenciones() As OleDbDataAdapter
         Dim oAdapter As New OleDbDataAdapter()
@@ -404,7 +404,7 @@ Partial Public Class Migracion
         Dim segundoDigitoVersion As Integer = ObtenerSegundoDigitoVersion(Version)
 
         If primeraDigitoVersion >= 8 Then
-            If segundoDigitoVersion >= 6 Then
+            If primeraDigitoVersion > 8 OrElse segundoDigitoVersion >= 6 Then
                 selectCmd.CommandText = "SELECT FH_SOLICITADA_APROBADA, ID_SOLICITUD, ID_SUBVENCION, NU_IMPORTE, TX_OTRA_ADMINISTRACION, TX_SOLICITADA_APROBADA, LG_MINIMIS FROM PATCD_SUBVENCIONES_RELACIONADA"
             Else
                 ' The constant keeps LG_MINIMIS in the loaded table, because the insert below
