@@ -16,17 +16,17 @@ Public Class MigracionPruebas
 
     ''' <summary>
     ''' The current schema turned into the layout that Migracion's SQL reads for the version: "86"
-    ''' lacks the closing dates, the document issuer columns and ID_EXPEDIENTE; "75" also lacks the
+    ''' lacks the closing dates and ID_EXPEDIENTE; "75" also lacks the document issuer columns, the
     ''' newer application and payment request columns, LG_MINIMIS and the A/D balance years, and
     ''' has UltimoTramo and five plain years; "52" has three, no bank columns, no NU_VOTOS and no
     ''' LG_DOC_ADJUNTO.
     ''' </summary>
     Private Shared Function Disposicion(ByVal version As String) As String
-        Dim sql As String = Quitar("PATCD_INFO_ECONOMICA", "FH_CIERRE_EJERCICIO_312 FH_CIERRE_EJERCICIO_315") & _
-            Quitar("PATCR_DOCUMENTOS_SOLICITUD", "TX_EMISOR TX_ORGANO TX_PROCEDIMIENTO LG_JUNTA")
+        Dim sql As String = Quitar("PATCD_INFO_ECONOMICA", "FH_CIERRE_EJERCICIO_312 FH_CIERRE_EJERCICIO_315")
         If version = "86" Then Return sql & Quitar("PATCD_ALEGACIONES", "ID_EXPEDIENTE")
         Const direccion As String = "TX_TVIA TX_NVIAC TX_NUMER TX_BLOQ TX_ESCA TX_PLAN TX_PUER TX_MOVIL TX_TVIA_NOT TX_NVIAC_NOT TX_NUMER_NOT TX_BLOQ_NOT TX_ESCA_NOT TX_PLAN_NOT TX_PUER_NOT TX_MOVIL_NOT TX_KMT TX_CNUMER TX_KMT_NOT TX_CNUMER_NOT"
-        sql &= Quitar("PATCD_SOLICITUDES", "TX_LOCALIDAD TX_LOCALIDAD_INV TX_LOCALIDAD_REP LG_NOTIFICA_ELEC TX_NOMBRE_ELEC TX_CIFNIF_ELEC TX_EMAIL_ELEC TX_MOVIL_ELEC NU_VOLUMEN_ANUAL NU_BALANCE NU_EMPLEADOS NU_SOCIOS NU_TOTAL_INVERSION TX_MATERIAS TX_PRODUCTOS CD_PAIS_IBAN CD_DC_IBAN " & direccion) & _
+        sql &= Quitar("PATCR_DOCUMENTOS_SOLICITUD", "TX_EMISOR TX_ORGANO TX_PROCEDIMIENTO LG_JUNTA") & _
+            Quitar("PATCD_SOLICITUDES", "TX_LOCALIDAD TX_LOCALIDAD_INV TX_LOCALIDAD_REP LG_NOTIFICA_ELEC TX_NOMBRE_ELEC TX_CIFNIF_ELEC TX_EMAIL_ELEC TX_MOVIL_ELEC NU_VOLUMEN_ANUAL NU_BALANCE NU_EMPLEADOS NU_SOCIOS NU_TOTAL_INVERSION TX_MATERIAS TX_PRODUCTOS CD_PAIS_IBAN CD_DC_IBAN " & direccion) & _
             Quitar("PATCD_SOLICITUDES_PAGO", "LG_ECOLOGICO TX_LOCALIDAD TX_LOCALIDAD_REP IE_JUSTIFICADA " & direccion) & _
             "ALTER TABLE PATCD_SOLICITUDES_PAGO RENAME COLUMN LG_ULTIMO_PAGO TO UltimoTramo;" & _
             Quitar("PATCR_BALANCES_CUENTA", "NU_AGNO_1A NU_AGNO_1D NU_AGNO_2A NU_AGNO_2D NU_AGNO_3A NU_AGNO_3D NU_AGNO_4D NU_AGNO_5D") & _

@@ -68,11 +68,11 @@ Partial Public Class Migracion
         segundoDigito = ObtenerSegundoDigitoVersion(Version)
 
         ' The query shape follows the schema version from the digits of Version. The second
-        ' digit is only checked when the first is 7 or more. For example, 7.7 reads the real
+        ' digit is only checked when the first is 7. For example, 7.7 reads the real
         ' TX_EMISOR, TX_ORGANO, TX_PROCEDIMIENTO and LG_JUNTA columns, while 7.6 gets
         ' placeholders in their place.
         If primerDigito >= 7 Then
-            If segundoDigito >= 7 Then
+            If primerDigito > 7 OrElse segundoDigito >= 7 Then
                 comandSelect.CommandText = "SELECT CD_APLICACION, CD_DOCUMENTO, CD_TIPO_SOLICITUD, FH_PRESENTACION, " + _
                                 "FH_SOLICITUD, ID_SOLICITUD, LG_DOC_ADJUNTO, LG_NECESARIO, TX_EMISOR, TX_ORGANO, TX_PROCEDIMIENTO, LG_JUNTA " + _
                                 "FROM PATCR_DOCUMENTOS_SOLICITUD"
