@@ -478,11 +478,11 @@ Partial Public Class Migracion
         updateCommand.Parameters.Add(New OleDbParameter("NU_PVP", OleDbType.Double, 0, "NU_PVP"))
         updateCommand.Parameters.Add(New OleDbParameter("NU_IMPORTE", OleDbType.Double, 0, "NU_IMPORTE"))
         updateCommand.Parameters.Add(New OleDbParameter("NU_AGNO", OleDbType.Integer, 0, "NU_AGNO"))
-        ' These two key parameters carry the row's current values. If a row's ID_SOLICITUD or
-        ' ID_DESC_INVERSION is edited in the dataset, the WHERE looks for the new key, not the one
-        ' stored in the table.
-        updateCommand.Parameters.Add(New OleDbParameter("ID_SOLICITUD", OleDbType.Integer, 0, "ID_SOLICITUD"))
-        updateCommand.Parameters.Add(New OleDbParameter("ID_DESC_INVERSION", OleDbType.Integer, 0, "ID_DESC_INVERSION"))
+        ' These two key parameters carry the row's original values. If a row's ID_SOLICITUD or
+        ' ID_DESC_INVERSION is edited in the dataset, the WHERE still looks for the key stored in
+        ' the table.
+        updateCommand.Parameters.Add(New OleDbParameter("ID_SOLICITUD", OleDbType.Integer, 0, ParameterDirection.Input, False, 0, 0, "ID_SOLICITUD", DataRowVersion.Original, Nothing))
+        updateCommand.Parameters.Add(New OleDbParameter("ID_DESC_INVERSION", OleDbType.Integer, 0, ParameterDirection.Input, False, 0, 0, "ID_DESC_INVERSION", DataRowVersion.Original, Nothing))
         updateCommand.Parameters.Add(New OleDbParameter("Original_TX_INVERSION", OleDbType.VarWChar, 0, ParameterDirection.Input, False, 0, 0, "TX_INVERSION", DataRowVersion.Original, Nothing))
         updateCommand.Parameters.Add(New OleDbParameter("Original_NU_UNIDAD", OleDbType.Integer, 0, ParameterDirection.Input, False, 0, 0, "NU_UNIDAD", DataRowVersion.Original, Nothing))
         updateCommand.Parameters.Add(New OleDbParameter("Original_NU_PVP", OleDbType.Double, 0, ParameterDirection.Input, False, 0, 0, "NU_PVP", DataRowVersion.Original, Nothing))
