@@ -85,9 +85,8 @@ Public Class MigracionPruebas
             Function() destino.GuardarInversionesGastos(Anadidas(origen.ObtenerInversionesGastos())),
             Function() destino.GuardarRelInversion(Anadidas(origen.ObtenerRelInversion())),
             Function() destino.GuardarDatosCriteriosValoracion(Anadidas(origen.ObtenerDatosCriteriosValoracion())),
-            Function() destino.GuardarListasJustificante(Anadidas(origen.ObtenerListasJustificante()))}
-        ' Only an 8.x database has alegaciones.
-        If version = "86" Then pasos.Add(Function() destino.GuardarAlegaciones(Anadidas(origen.ObtenerAlegaciones())))
+            Function() destino.GuardarListasJustificante(Anadidas(origen.ObtenerListasJustificante())),
+            Function() destino.GuardarAlegaciones(Anadidas(origen.ObtenerAlegaciones()))}
         For Each paso As Func(Of Boolean) In pasos
             Assert.True(paso(), String.Join(" ", Mensajes))
         Next

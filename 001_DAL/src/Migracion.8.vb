@@ -143,6 +143,9 @@ Partial Public Class Migracion
                 ComSelect.CommandText = "SELECT ID_SOLICITUD, TX_PROYECTO, CD_CONCEDIDA, LG_ACEPTA, TX_ALEGACIONES, """" as ID_EXPEDIENTE " & _
                                         " FROM PATCD_ALEGACIONES"
             End If
+        Else
+            ComSelect.CommandText = "SELECT ID_SOLICITUD, TX_PROYECTO, CD_CONCEDIDA, LG_ACEPTA, TX_ALEGACIONES, """" as ID_EXPEDIENTE " & _
+                                    " FROM PATCD_ALEGACIONES"
         End If
         ComSelect.Connection = conn
 
@@ -269,7 +272,7 @@ Partial Public Class Migracion
         ' were read. A row changed elsewhere is left in place, and the save reports a concurrency
         ' error.
         ComDelete.CommandText = "DELETE FROM PATCR_BAREMA_SOL WHERE (ID_SOLICITUD = ?) AND (ID_CRITERIO = ?) " & _
-                                " AND (LG_CRITERIO = ? OR ? IS NULL AND LG_CRITERIO IS NULL) AND (NU_PUNTOS = ?) "
+                                " AND (LG_CRITERIO = ? OR ? IS NULL AND LG_CRITERIO IS NULL) AND (iif( NU_PUNTOS > 0, NU_PUNTOS, 0.00) = ?) "
         ComDelete.Connection = conn
         ComDelete.Parameters.Add(New OleDbParameter("Original_ID_SOLICITUD", OleDbType.Integer, 0, ParameterDirection.Input, _
             False, CType(0, Byte), CType(0, Byte), "ID_SOLICITUD", DataRowVersion.Original, Nothing))
