@@ -113,6 +113,7 @@ Public Class MigracionPruebas
             "INSERT INTO PATCD_INFO_TECNICA (ID_SOLICITUD, LB_DESC_TECNICA) VALUES (1, 'Prensa');")
         Assert.Equal("", New DAL.Migracion(ruta, "85").ObtenerSolicitudes(1).Tables(0).Rows(0)("TX_KMT_NOT"))
         Assert.ThrowsAny(Of Exception)(Function() New DAL.Migracion(ruta, "86").ObtenerSolicitudes(1))
+        Assert.ThrowsAny(Of Exception)(Function() New DAL.Migracion(ruta, "92").ObtenerSolicitudes(1))
         Dim documentos As DataRowCollection = New DAL.Migracion(ruta, "69").ObtenerDocAsociada(1).Tables(0).Rows
         Assert.Equal(New Integer() {1, 0}, documentos.Cast(Of DataRow).Select(Function(r) CInt(r("LG_DOC_ADJUNTO"))).ToArray())
         Assert.ThrowsAny(Of Exception)(Function() New DAL.Migracion(ruta, "77").ObtenerDocAsociada(1))

@@ -73,11 +73,10 @@ Partial Public Class Migracion
         ' have no effect here.
         Dim Version1 As Integer = ObtenerPrimerDigitoVersion(Version)
         Dim Version2 As Integer = ObtenerSegundoDigitoVersion(Version)
-        ' The second digit is compared on its own. The full list is read only when the first digit
-        ' is 8 or more and the second is 6 or more. Any other 8.x or higher version takes the
-        ' branch below.
+        ' The full list is read when the first digit is above 8, or when it is 8 and the second
+        ' is 6 or more. Any other 8.x version takes the branch below.
         If Version1 >= 8 Then
-            If Version2 >= 6 Then
+            If Version1 > 8 Or Version2 >= 6 Then
                 cmd.CommandText = _
                 "SELECT CD_BANCO, CD_CUENTA_CORRIENTE, CD_DECRETO, CD_DIGITO_CONTROL, CD_MUNICIPIO, CD_MUNICIPIO_BANCO, CD_MUNICIPIO_INV, CD_MUNICIPIO_REP, " & _
                     "CD_PROVINCIA, CD_PROVINCIA_BANCO, CD_PROVINCIA_INV, CD_PROVINCIA_REP, CD_SECTOR, CD_SUCURSAL, CD_TIPO_SOLICITUD, Descripcion, fAlta, " & _
@@ -282,9 +281,9 @@ Partial Public Class Migracion
         ' From here on, the 8.6+ list reads real source values. The other 8.x branch supplies 0 or
         ' "" for these source columns.
         cmdin.Parameters.Add(New OleDbParameter("LG_NOTIFICA_ELEC", OleDbType.SmallInt, 0, "LG_NOTIFICA_ELEC"))
-        cmdin.Parameters.Add(New OleDbParameter("TX_NOMBRE_ELEC", OleDbType.VarWChar, 12, "TX_NOMBRE_ELEC"))
+        cmdin.Parameters.Add(New OleDbParameter("TX_NOMBRE_ELEC", OleDbType.VarWChar, 0, "TX_NOMBRE_ELEC"))
         cmdin.Parameters.Add(New OleDbParameter("TX_CIFNIF_ELEC", OleDbType.VarWChar, 12, "TX_CIFNIF_ELEC"))
-        cmdin.Parameters.Add(New OleDbParameter("TX_EMAIL_ELEC", OleDbType.VarWChar, 12, "TX_EMAIL_ELEC"))
+        cmdin.Parameters.Add(New OleDbParameter("TX_EMAIL_ELEC", OleDbType.VarWChar, 0, "TX_EMAIL_ELEC"))
         cmdin.Parameters.Add(New OleDbParameter("TX_MOVIL_ELEC", OleDbType.VarWChar, 12, "TX_MOVIL_ELEC"))
         cmdin.Parameters.Add(New OleDbParameter("NU_VOLUMEN_ANUAL", OleDbType.Double, 0, "NU_VOLUMEN_ANUAL"))
         cmdin.Parameters.Add(New OleDbParameter("NU_BALANCE", OleDbType.Double, 0, "NU_BALANCE"))
