@@ -247,9 +247,9 @@ Partial Public Class Solicitudes
         ' The WHERE clause fixes LG_ACTIVO, so rows are ordered in practice by CD_EPIGRAFE alone.
         command.CommandText += " ORDER BY PATCR_BALANCES_CUENTA.LG_ACTIVO DESC, PATCR_BALANCES_CUENTA.CD_EPIGRAFE"
 
-        ' Only 3.1.2 and 3.1.5 sort descending here. Model 3.1.3 keeps ascending order in this
-        ' query while the other balance queries reverse it.
-        If modelo = "3.1.2" Or modelo = "3.1.5" Then
+        ' Models 3.1.2, 3.1.3 and 3.1.5 sort descending here, the same as the other balance
+        ' queries.
+        If modelo = "3.1.2" Or modelo = "3.1.3" Or modelo = "3.1.5" Then
             command.CommandText += "  DESC"
         End If
         adapter.SelectCommand = command
