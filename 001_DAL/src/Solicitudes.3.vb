@@ -44,7 +44,6 @@ Partial Public Class Solicitudes
                 " PATCD_SOLICITUDES.TX_FAX_NOTIFICACION," & vbCr & _
                 " PATCD_SOLICITUDES.nRIA, PATCD_SOLICITUDES.SectorREP," & vbCr & _
                 " PATCD_SOLICITUDES.Descripcion," & vbCr & _
-                " PATCD_SOLICITUDES.Descripcion," & vbCr & _
                 " PATCD_SOLICITUDES.TX_NVIAC," & vbCr & _
                 " PATCD_SOLICITUDES.TX_NVIAC_NOT," & vbCr & _
                 " PATCD_SOLICITUDES.fAlta," & vbCr & _
