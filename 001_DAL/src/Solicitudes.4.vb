@@ -137,9 +137,9 @@ Partial Public Class Solicitudes
         cmdInsert.Parameters.Add(New OleDbParameter("TX_MOVIL_NOT", OleDbType.VarWChar, 50, "TX_MOVIL_NOT"))
 
         cmdInsert.Parameters.Add(New OleDbParameter("LG_NOTIFICA_ELEC", OleDbType.SmallInt, 0, "LG_NOTIFICA_ELEC"))
-        cmdInsert.Parameters.Add(New OleDbParameter("TX_NOMBRE_ELEC", OleDbType.VarWChar, 12, "TX_NOMBRE_ELEC"))
+        cmdInsert.Parameters.Add(New OleDbParameter("TX_NOMBRE_ELEC", OleDbType.VarWChar, 150, "TX_NOMBRE_ELEC"))
         cmdInsert.Parameters.Add(New OleDbParameter("TX_CIFNIF_ELEC", OleDbType.VarWChar, 12, "TX_CIFNIF_ELEC"))
-        cmdInsert.Parameters.Add(New OleDbParameter("TX_EMAIL_ELEC", OleDbType.VarWChar, 12, "TX_EMAIL_ELEC"))
+        cmdInsert.Parameters.Add(New OleDbParameter("TX_EMAIL_ELEC", OleDbType.VarWChar, 100, "TX_EMAIL_ELEC"))
         cmdInsert.Parameters.Add(New OleDbParameter("TX_MOVIL_ELEC", OleDbType.VarWChar, 12, "TX_MOVIL_ELEC"))
 
         cmdInsert.Parameters.Add(New OleDbParameter("NU_VOLUMEN_ANUAL", OleDbType.Double, 0, "NU_VOLUMEN_ANUAL"))
@@ -263,7 +263,7 @@ Partial Public Class Solicitudes
         cmdUpdate.Parameters.Add(New OleDbParameter("NU_SOCIOS", OleDbType.Integer, 0, "NU_SOCIOS"))
 
         cmdUpdate.Parameters.Add(New OleDbParameter("NU_TOTAL_INVERSION", OleDbType.Double, 0, "NU_TOTAL_INVERSION"))
-        cmdUpdate.Parameters.Add(New OleDbParameter("TX_MATERIAS", OleDbType.VarWChar, 150, "TX_MATERIAS"))
+        cmdUpdate.Parameters.Add(New OleDbParameter("TX_MATERIAS", OleDbType.VarWChar, 0, "TX_MATERIAS"))
         cmdUpdate.Parameters.Add(New OleDbParameter("TX_PRODUCTOS", OleDbType.VarWChar, 0, "TX_PRODUCTOS"))
 
         cmdUpdate.Parameters.Add(New OleDbParameter("CD_PAIS_IBAN", OleDbType.VarWChar, 2, "CD_PAIS_IBAN"))
