@@ -97,6 +97,18 @@ Public Class SolicitudesPruebas
         Assert.Empty(s.ObtenerConstrucciones(3, 3).Tables(0).Rows)
     End Sub
 
+    <Fact>
+    Public Sub BorraLasPuntuacionesSinPuntos()
+        CrearBaseDatos("INSERT INTO PATCR_BAREMA_SOL (ID_SOLICITUD, ID_CRITERIO, LG_CRITERIO, NU_PUNTOS) VALUES (3, 1, 1, NULL), (3, 2, 1, -2);")
+        Dim s As New DAL.Solicitudes()
+        Dim ds As BOL.DsBaremaSol = s.ObtenerDatosCriteriosValoracion(3)
+        For Each fila As DataRow In ds.Tables(0).Rows
+            fila.Delete()
+        Next
+        Assert.True(s.GuardarDatosCriteriosValoracion(ds, 3), String.Join(" ", Mensajes))
+        Assert.Empty(s.ObtenerDatosCriteriosValoracion(3).Tables(0).Rows)
+    End Sub
+
 End Class
 
 Public Class SolicitudesDocumentosPruebas

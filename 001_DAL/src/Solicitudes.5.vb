@@ -235,7 +235,7 @@ Partial Public Class Solicitudes
         ' twice) and the original NU_PUNTOS all still match.
         dComm.CommandText = "DELETE FROM PATCR_BAREMA_SOL WHERE (ID_SOLICITUD = ?) AND (ID_CRITERIO = ?) " & _
                               " AND (LG_CRITERIO = ? OR ? IS NULL AND LG_CRITERIO IS NULL) " & _
-                              "AND (NU_PUNTOS = ?) "
+                              "AND (iif( NU_PUNTOS > 0, NU_PUNTOS, 0.00) = ?) "
         dComm.Parameters.Add(New OleDbParameter("Original_ID_SOLICITUD", OleDbType.Integer, 0, System.Data.ParameterDirection.Input, False, 0, 0, "ID_SOLICITUD", System.Data.DataRowVersion.Original, Nothing))
         dComm.Parameters.Add(New OleDbParameter("Original_ID_CRITERIO", OleDbType.Integer, 0, System.Data.ParameterDirection.Input, False, 0, 0, "ID_CRITERIO", System.Data.DataRowVersion.Original, Nothing))
         dComm.Parameters.Add(New OleDbParameter("Original_LG_CRITERIO", OleDbType.Integer, 0, System.Data.ParameterDirection.Input, False, 0, 0, "LG_CRITERIO", System.Data.DataRowVersion.Original, Nothing))
