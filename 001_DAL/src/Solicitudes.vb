@@ -179,6 +179,8 @@ Partial Public Class Solicitudes
         daCmdDelete.Parameters.Add(New OleDb.OleDbParameter("Original_FH_HASTA1", OleDb.OleDbType.DBDate, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "FH_HASTA", System.Data.DataRowVersion.Original, Nothing))
         daCmdDelete.Parameters.Add(New OleDb.OleDbParameter("Original_FH_INICIO", OleDb.OleDbType.DBDate, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "FH_INICIO", System.Data.DataRowVersion.Original, Nothing))
         daCmdDelete.Parameters.Add(New OleDb.OleDbParameter("Original_FH_INICIO1", OleDb.OleDbType.DBDate, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "FH_INICIO", System.Data.DataRowVersion.Original, Nothing))
+        AsignarTransaccion(daCmdSel)
+        AsignarTransaccion(daCmdInsert, daCmdUpdate, daCmdDelete)
 
         da.SelectCommand = daCmdSel
         da.InsertCommand = daCmdInsert
@@ -266,6 +268,8 @@ Partial Public Class Solicitudes
         daCmdDelete.Parameters.Add(New OleDb.OleDbParameter("Original_CD_TIPO_ORDENACION1", OleDb.OleDbType.VarWChar, 1, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "CD_TIPO_ORDENACION", System.Data.DataRowVersion.Original, Nothing))
         daCmdDelete.Parameters.Add(New OleDb.OleDbParameter("Original_DS_MODELO", OleDb.OleDbType.VarWChar, 150, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "DS_MODELO", System.Data.DataRowVersion.Original, Nothing))
         daCmdDelete.Parameters.Add(New OleDb.OleDbParameter("Original_DS_MODELO1", OleDb.OleDbType.VarWChar, 150, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "DS_MODELO", System.Data.DataRowVersion.Original, Nothing))
+        AsignarTransaccion(daCmdSel)
+        AsignarTransaccion(daCmdInsert, daCmdUpdate, daCmdDelete)
 
         da.SelectCommand = daCmdSel
         da.InsertCommand = daCmdInsert
@@ -356,6 +360,8 @@ Partial Public Class Solicitudes
         daCmdDelete.Parameters.Add(New OleDb.OleDbParameter("Original_LG_CALCULADO1", OleDb.OleDbType.SmallInt, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "LG_CALCULADO", System.Data.DataRowVersion.Original, Nothing))
         daCmdDelete.Parameters.Add(New OleDb.OleDbParameter("Original_NU_NIVEL", OleDb.OleDbType.SmallInt, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "NU_NIVEL", System.Data.DataRowVersion.Original, Nothing))
         daCmdDelete.Parameters.Add(New OleDb.OleDbParameter("Original_NU_NIVEL1", OleDb.OleDbType.SmallInt, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "NU_NIVEL", System.Data.DataRowVersion.Original, Nothing))
+        AsignarTransaccion(daCmdSel)
+        AsignarTransaccion(daCmdInsert, daCmdUpdate, daCmdDelete)
 
         da.SelectCommand = daCmdSel
         da.InsertCommand = daCmdInsert
@@ -379,6 +385,7 @@ Partial Public Class Solicitudes
         ds = New DataSet
         da = New OleDbDataAdapter
         da = GetAdapterEpigrafeCalculado()
+        AsignarTransaccion(da.SelectCommand)
         ds.Tables.Add()
         da.Fill(ds.Tables(0))
         Return ds
@@ -395,6 +402,7 @@ Partial Public Class Solicitudes
         da = New OleDbDataAdapter
         da = GetAdapterEpigrafeCalculado()
         Try
+            AsignarTransaccion(da.InsertCommand, da.UpdateCommand, da.DeleteCommand)
             da.Update(ds, ds.Tables(0).TableName)
             res = True
         Catch ex As Exception
