@@ -95,6 +95,9 @@ Public Class SolicitudesPagoDocumentosPruebas
         Assert.Equal("Obra civil", gaia.Tables("COMPARATIVA").Rows(0)("Descripcion de Grupo"))
         Assert.Empty(sp.ObtenerGeneracionSPCalidadGAIA(2).Tables)
         Assert.Single(Mensajes)
+        CrearBaseDatos("INSERT INTO PATCD_LISTAS_JUSTIFICANTE (ID_SOLICITUD_PAGO, ID_JUSTIFICANTE, ID_CONCEPTO) VALUES (1, 1, 165), (1, 2, 165);")
+        Dim decreto18 As DataTable = New DAL.SolicitudesPago().ObtenerGeneracionSolicitudPago(1, 18).Tables("PATCD_LISTAS_JUSTIFICANTE")
+        Assert.Equal({262, 262}, decreto18.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("ID_CONCEPTO"))))
     End Sub
 
 End Class

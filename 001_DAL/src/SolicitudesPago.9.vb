@@ -65,8 +65,8 @@ Partial Public Class SolicitudesPago
 
   ''' <summary>
   ''' Renumbers the summary concepts 163 to 170 to 260 to 267, adding 97 to each, so 165 becomes
-  ''' 262. Only the first row with each code is changed, and a later row with the same code keeps
-  ''' its old value. No target code falls in 163 to 170, so a renumbered row is never picked up
+  ''' 262. Every row with each code is changed. No target code falls in 163 to 170, so a
+  ''' renumbered row is never picked up
   ''' again by a later step. An exception shows its message and is swallowed, and codes already
   ''' renumbered stay changed.
   ''' </summary>
@@ -74,35 +74,35 @@ Partial Public Class SolicitudesPago
     Try
       Dim rows() As DataRow = ds.Tables(sTabla).Select(sCampo + "= 163")
       If rows.Length Then
-        rows(0)(sCampo) = 260
+        For Each r As DataRow In rows : r(sCampo) = 260 : Next
       End If
       rows = ds.Tables(sTabla).Select(sCampo + "= 164")
       If rows.Length Then
-        rows(0)(sCampo) = 261
+        For Each r As DataRow In rows : r(sCampo) = 261 : Next
       End If
       rows = ds.Tables(sTabla).Select(sCampo + "= 165")
       If rows.Length Then
-        rows(0)(sCampo) = 262
+        For Each r As DataRow In rows : r(sCampo) = 262 : Next
       End If
       rows = ds.Tables(sTabla).Select(sCampo + "= 166")
       If rows.Length Then
-        rows(0)(sCampo) = 263
+        For Each r As DataRow In rows : r(sCampo) = 263 : Next
       End If
       rows = ds.Tables(sTabla).Select(sCampo + "= 167")
       If rows.Length Then
-        rows(0)(sCampo) = 264
+        For Each r As DataRow In rows : r(sCampo) = 264 : Next
       End If
       rows = ds.Tables(sTabla).Select(sCampo + "= 168")
       If rows.Length Then
-        rows(0)(sCampo) = 265
+        For Each r As DataRow In rows : r(sCampo) = 265 : Next
       End If
       rows = ds.Tables(sTabla).Select(sCampo + "= 169")
       If rows.Length Then
-        rows(0)(sCampo) = 266
+        For Each r As DataRow In rows : r(sCampo) = 266 : Next
       End If
       rows = ds.Tables(sTabla).Select(sCampo + "= 170")
       If rows.Length Then
-        rows(0)(sCampo) = 267
+        For Each r As DataRow In rows : r(sCampo) = 267 : Next
       End If
 
     Catch ex As Exception
