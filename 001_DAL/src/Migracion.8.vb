@@ -132,9 +132,10 @@ Partial Public Class Migracion
         PrimerDigito = ObtenerPrimerDigitoVersion(Version)
         SegundoDigito = ObtenerSegundoDigitoVersion(Version)
         ' Only the select text depends on these digits; insert, update and delete always name
-        ' ID_EXPEDIENTE. When both digits are at least 8, the real column is read.
+        ' ID_EXPEDIENTE. When the first digit is above 8, or is 8 and the second is at least 8, the
+        ' real column is read.
         If PrimerDigito >= 8 Then
-            If SegundoDigito >= 8 Then
+            If PrimerDigito > 8 OrElse SegundoDigito >= 8 Then
                 ComSelect.CommandText = "SELECT ID_SOLICITUD, TX_PROYECTO, CD_CONCEDIDA, LG_ACEPTA, TX_ALEGACIONES, ID_EXPEDIENTE " & _
                                         " FROM PATCD_ALEGACIONES"
             Else
