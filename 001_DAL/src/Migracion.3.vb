@@ -56,9 +56,9 @@ Partial Public Class Migracion
                 ' The second character of version is read as the digit, so for "37" the 7 is
                 ' compared. A version shorter than two characters throws
                 ' ArgumentOutOfRangeException, and a non-digit in that place throws
-                ' InvalidCastException, both before any query runs. Digits 8 and 9 fall through
-                ' and keep the adapter's default query.
-                If CType(version.Substring(1, 1), Integer) < 8 Then
+                ' InvalidCastException, both before any query runs. Digits 8 and 9, like a first
+                ' digit above 8, fall through and keep the adapter's default query.
+                If ObtenerPrimerDigitoVersion(version) <= 8 And CType(version.Substring(1, 1), Integer) < 8 Then
                     ' A second digit below 8 reads the TX_ columns but not FH_CIERRE_EJERCICIO_312
                     ' and FH_CIERRE_EJERCICIO_315, so those are left without values in the filled
                     ' rows.
