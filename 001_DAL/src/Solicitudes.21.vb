@@ -226,10 +226,9 @@ Partial Public Class Solicitudes
         Return ds
     End Function
     ''' <summary>
-    ''' Remaps concept codes 163 to 170 onto 260 to 267 by adding 97, so 165 becomes 262. Only the
-    ''' first row found for each code changes, and later duplicates keep the old code. The changed
-    ''' rows become Modified in memory and are not saved here. Errors are shown and leave any
-    ''' remaining codes unmapped.
+    ''' Remaps concept codes 163 to 170 onto 260 to 267 by adding 97, so 165 becomes 262. Every row
+    ''' with each code changes. The changed rows become Modified in memory and are not saved here.
+    ''' Errors are shown and leave any remaining codes unmapped.
     ''' </summary>
     Private Sub CambiarConceptosResumenDecr18(ByRef ds As DataSet, ByVal sTabla As String, ByVal sCampo As String)
         Try
@@ -238,21 +237,21 @@ Partial Public Class Solicitudes
             ' sCampo goes straight into the Select filter expression, so it must be a column name
             ' of sTabla.
             dUpd = ds.Tables(sTabla).Select(sCampo & "= 163")
-            If dUpd.Length > 0 Then dUpd(0)(sCampo) = 260
+            For Each r As DataRow In dUpd : r(sCampo) = 260 : Next
             dUpd = ds.Tables(sTabla).Select(sCampo & "= 164")
-            If dUpd.Length > 0 Then dUpd(0)(sCampo) = 261
+            For Each r As DataRow In dUpd : r(sCampo) = 261 : Next
             dUpd = ds.Tables(sTabla).Select(sCampo & "= 165")
-            If dUpd.Length > 0 Then dUpd(0)(sCampo) = 262
+            For Each r As DataRow In dUpd : r(sCampo) = 262 : Next
             dUpd = ds.Tables(sTabla).Select(sCampo & "= 166")
-            If dUpd.Length > 0 Then dUpd(0)(sCampo) = 263
+            For Each r As DataRow In dUpd : r(sCampo) = 263 : Next
             dUpd = ds.Tables(sTabla).Select(sCampo & "= 167")
-            If dUpd.Length > 0 Then dUpd(0)(sCampo) = 264
+            For Each r As DataRow In dUpd : r(sCampo) = 264 : Next
             dUpd = ds.Tables(sTabla).Select(sCampo & "= 168")
-            If dUpd.Length > 0 Then dUpd(0)(sCampo) = 265
+            For Each r As DataRow In dUpd : r(sCampo) = 265 : Next
             dUpd = ds.Tables(sTabla).Select(sCampo & "= 169")
-            If dUpd.Length > 0 Then dUpd(0)(sCampo) = 266
+            For Each r As DataRow In dUpd : r(sCampo) = 266 : Next
             dUpd = ds.Tables(sTabla).Select(sCampo & "= 170")
-            If dUpd.Length > 0 Then dUpd(0)(sCampo) = 267
+            For Each r As DataRow In dUpd : r(sCampo) = 267 : Next
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
