@@ -319,6 +319,7 @@ Partial Public Class Solicitudes
             Dim cmdSel As OleDbCommand = New OleDbCommand
             cmdSel.CommandText = "SELECT ID_SOLICITUD FROM PATCD_SOLICITUDES ORDER BY ID_SOLICITUD DESC"
             cmdSel.Connection = conn
+            AsignarTransaccion(cmdSel)
             da.SelectCommand = cmdSel
             Dim dsSolicitud As New DataSet
             da.Fill(dsSolicitud)

@@ -315,6 +315,7 @@ Partial Public Class Solicitudes
                 cmd.CommandText = cmd.CommandText & " ORDER BY " & col & " DESC"
             End If
             cmd.Connection = conn
+            AsignarTransaccion(cmd)
             da.SelectCommand = cmd
             Dim dt As New DataSet()
             da.Fill(dt)
