@@ -327,19 +327,19 @@ Partial Public Class Migracion
         ' The flag decides whether NU_VOTOS is read. It starts False, so an empty Version or a
         ' first digit of 6 or more reads NU_VOTOS. A first digit from 0 to 5 leaves it out. For
         ' example, 5 gives no NU_VOTOS, 6 gives it.
-        Dim tituromisos As Boolean
+        Dim flagSinVotos As Boolean
 
         ' The digit is computed before Version is tested for empty, so ObtenerPrimerDigitoVersion
         ' must accept an empty Version.
         Dim primerDigito As Integer = ObtenerPrimerDigitoVersion(Version)
 
         If Version = "" Then
-            tituromisos = False
+            flagSinVotos = False
         ElseIf primerDigito < 6 Then
-            tituromisos = True
+            flagSinVotos = True
         End If
 
-        If tituromisos Then
+        If flagSinVotos Then
             cmdSelect.CommandText = "SELECT CD_TITULAR, ID_SOLICITUD, NU_PORCENTAJE_PARTICIPA, TX_NOMBRE_TITULAR " & _
                                     "FROM PATCD_TITULARES"
         Else
