@@ -66,9 +66,8 @@ Partial Public Class SolicitudesPago
   ''' <summary>
   ''' Renumbers the summary concepts 163 to 170 to 260 to 267, adding 97 to each, so 165 becomes
   ''' 262. Every row with each code is changed. No target code falls in 163 to 170, so a
-  ''' renumbered row is never picked up
-  ''' again by a later step. An exception shows its message and is swallowed, and codes already
-  ''' renumbered stay changed.
+  ''' renumbered row is never picked up again by a later step. An exception shows its message and
+  ''' is swallowed, and codes already renumbered stay changed.
   ''' </summary>
   Private Sub CambiarConceptosResumenDecr18(ByRef ds As DataSet, ByVal sTabla As String, ByVal sCampo As String)
     Try
