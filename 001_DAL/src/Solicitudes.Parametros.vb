@@ -83,6 +83,8 @@ Partial Public Class Solicitudes
         ' This uses the same double binding as the UPDATE: the two copies feed "CD_CODEPIGRAFE =
         ' ?" and "? IS NULL", in that order.
         SqlDeleteCommand1.Parameters.Add(New OleDbParameter("Original_CD_CODEPIGRAFE1", OleDbType.VarWChar, 10, ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "CD_CODEPIGRAFE", DataRowVersion.Original, Nothing))
+        AsignarTransaccion(SqlSelectCommand1)
+        AsignarTransaccion(SqlInsertCommand1, SqlUpdateCommand1, SqlDeleteCommand1)
         '
         'da
         '

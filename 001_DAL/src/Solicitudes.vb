@@ -385,7 +385,6 @@ Partial Public Class Solicitudes
         ds = New DataSet
         da = New OleDbDataAdapter
         da = GetAdapterEpigrafeCalculado()
-        AsignarTransaccion(da.SelectCommand)
         ds.Tables.Add()
         da.Fill(ds.Tables(0))
         Return ds
@@ -402,7 +401,6 @@ Partial Public Class Solicitudes
         da = New OleDbDataAdapter
         da = GetAdapterEpigrafeCalculado()
         Try
-            AsignarTransaccion(da.InsertCommand, da.UpdateCommand, da.DeleteCommand)
             da.Update(ds, ds.Tables(0).TableName)
             res = True
         Catch ex As Exception
