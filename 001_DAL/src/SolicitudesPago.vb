@@ -47,7 +47,7 @@ Partial Public Class SolicitudesPago
             Dim cmd As New OleDb.OleDbCommand
             cmd.CommandText = "SELECT ID_SOLICITUD_PAGO FROM PATCD_SOLICITUDES_PAGO ORDER BY ID_SOLICITUD_PAGO DESC"
             cmd.Connection = conn
-            If Not trans Is Nothing AndAlso Not trans.Connection Is Nothing Then cmd.Transaction = trans
+            AsignarTransaccion(cmd, cmd, cmd)
             da.SelectCommand = cmd
             ds = New DataSet
             da.Fill(ds)
