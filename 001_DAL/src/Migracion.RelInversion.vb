@@ -134,17 +134,12 @@ Partial Public Class Migracion
         ' Only the select text depends on these digits; insert, update and delete always name
         ' ID_EXPEDIENTE. When the first digit is above 8, or is 8 and the second is at least 8, the
         ' real column is read.
-        If PrimerDigito >= 8 Then
-            If PrimerDigito > 8 OrElse SegundoDigito >= 8 Then
-                ComSelect.CommandText = "SELECT ID_SOLICITUD, TX_PROYECTO, CD_CONCEDIDA, LG_ACEPTA, TX_ALEGACIONES, ID_EXPEDIENTE " & _
-                                        " FROM PATCD_ALEGACIONES"
-            Else
-                ' With a lower second digit, a constant stands in for ID_EXPEDIENTE so the filled
-                ' table keeps the same columns.
-                ComSelect.CommandText = "SELECT ID_SOLICITUD, TX_PROYECTO, CD_CONCEDIDA, LG_ACEPTA, TX_ALEGACIONES, """" as ID_EXPEDIENTE " & _
-                                        " FROM PATCD_ALEGACIONES"
-            End If
+        If PrimerDigito > 8 OrElse (PrimerDigito = 8 AndAlso SegundoDigito >= 8) Then
+            ComSelect.CommandText = "SELECT ID_SOLICITUD, TX_PROYECTO, CD_CONCEDIDA, LG_ACEPTA, TX_ALEGACIONES, ID_EXPEDIENTE " & _
+                                    " FROM PATCD_ALEGACIONES"
         Else
+            ' With an older version, a constant stands in for ID_EXPEDIENTE so the filled table
+            ' keeps the same columns.
             ComSelect.CommandText = "SELECT ID_SOLICITUD, TX_PROYECTO, CD_CONCEDIDA, LG_ACEPTA, TX_ALEGACIONES, """" as ID_EXPEDIENTE " & _
                                     " FROM PATCD_ALEGACIONES"
         End If
