@@ -72,37 +72,21 @@ Partial Public Class SolicitudesPago
   Private Sub CambiarConceptosResumenDecr18(ByRef ds As DataSet, ByVal sTabla As String, ByVal sCampo As String)
     Try
       Dim rows() As DataRow = ds.Tables(sTabla).Select(sCampo + "= 163")
-      If rows.Length Then
-        For Each r As DataRow In rows : r(sCampo) = 260 : Next
-      End If
+      For Each r As DataRow In rows : r(sCampo) = 260 : Next
       rows = ds.Tables(sTabla).Select(sCampo + "= 164")
-      If rows.Length Then
-        For Each r As DataRow In rows : r(sCampo) = 261 : Next
-      End If
+      For Each r As DataRow In rows : r(sCampo) = 261 : Next
       rows = ds.Tables(sTabla).Select(sCampo + "= 165")
-      If rows.Length Then
-        For Each r As DataRow In rows : r(sCampo) = 262 : Next
-      End If
+      For Each r As DataRow In rows : r(sCampo) = 262 : Next
       rows = ds.Tables(sTabla).Select(sCampo + "= 166")
-      If rows.Length Then
-        For Each r As DataRow In rows : r(sCampo) = 263 : Next
-      End If
+      For Each r As DataRow In rows : r(sCampo) = 263 : Next
       rows = ds.Tables(sTabla).Select(sCampo + "= 167")
-      If rows.Length Then
-        For Each r As DataRow In rows : r(sCampo) = 264 : Next
-      End If
+      For Each r As DataRow In rows : r(sCampo) = 264 : Next
       rows = ds.Tables(sTabla).Select(sCampo + "= 168")
-      If rows.Length Then
-        For Each r As DataRow In rows : r(sCampo) = 265 : Next
-      End If
+      For Each r As DataRow In rows : r(sCampo) = 265 : Next
       rows = ds.Tables(sTabla).Select(sCampo + "= 169")
-      If rows.Length Then
-        For Each r As DataRow In rows : r(sCampo) = 266 : Next
-      End If
+      For Each r As DataRow In rows : r(sCampo) = 266 : Next
       rows = ds.Tables(sTabla).Select(sCampo + "= 170")
-      If rows.Length Then
-        For Each r As DataRow In rows : r(sCampo) = 267 : Next
-      End If
+      For Each r As DataRow In rows : r(sCampo) = 267 : Next
 
     Catch ex As Exception
       MessageBox.Show(ex.Message)
