@@ -34,6 +34,35 @@ Public Class TransformadorPruebas
     End Sub
 
     <Fact>
+    Public Sub UnValorQueFaltaQuedaVacioYElImporteSeRedondeaALosCentimos()
+        Dim xml As String = "<DATOS>" & _
+            "<CLIENTES><NUM>3</NUM></CLIENTES>" & _
+            "<CLIENTES><NOMBRE>Eva</NOMBRE><NUM>4</NUM><IMPORTE>1.999</IMPORTE></CLIENTES>" & _
+            "</DATOS>"
+        Dim diseno As String = "CLIENTES" & vbTab & "Inicio" & vbCrLf & _
+            "NOMBRE" & vbTab & "1" & vbTab & "6" & vbTab & "nombre" & vbTab & "2" & vbCrLf & _
+            "NUM" & vbTab & "7" & vbTab & "4" & vbTab & "numero" & vbTab & "1" & vbCrLf & _
+            "IMPORTE" & vbTab & "11" & vbTab & "8" & vbTab & "importe" & vbTab & "4" & vbCrLf & vbCrLf
+        Assert.Equal(New String() {"      0003" & "00000000", "Eva   0004" & "00000200"}, Convertir(xml, diseno))
+    End Sub
+
+    <Fact>
+    Public Sub EjecutarDevuelveElErrorDeUnaRutaQueNoSeAbre()
+        Dim carpeta As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(carpeta)
+        File.WriteAllText(Path.Combine(carpeta, "datos.xml"), "<DATOS><CLIENTES><NOMBRE>Ana</NOMBRE></CLIENTES></DATOS>")
+        File.WriteAllText(Path.Combine(carpeta, "diseno.txt"), "CLIENTES" & vbTab & "Inicio" & vbCrLf & "NOMBRE" & vbTab & "1" & vbTab & "5" & vbTab & "nombre" & vbTab & "2" & vbCrLf & vbCrLf)
+        Dim t As New Convertidor.Transformador()
+        t.rutaXML = Path.Combine(carpeta, "datos.xml")
+        t.RutaXLS = Path.Combine(carpeta, "falta.txt")
+        t.RutaTXT = Path.Combine(carpeta, "salida.txt")
+        Assert.NotEqual("", t.Ejecutar())
+        t.RutaXLS = Path.Combine(carpeta, "diseno.txt")
+        t.RutaTXT = Path.Combine(carpeta, "falta", "salida.txt")
+        Assert.NotEqual("", t.Ejecutar())
+    End Sub
+
+    <Fact>
     Public Sub FormateaTextoMultilineaFechaVaciaYCampoErroneo()
         Dim xml As String = "<DATOS><NOTAS><TEXTO>  uno" & vbCrLf & "dos</TEXTO><FECHA></FECHA><NUM>5</NUM></NOTAS></DATOS>"
         Dim diseno As String = "NOTAS" & vbTab & "Inicio" & vbCrLf & _

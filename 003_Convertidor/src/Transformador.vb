@@ -80,13 +80,14 @@ Public Class Transformador
     ''' Lines are gathered first and written only when every table has been converted.
     ''' </summary>
     Private Function ConvertirXML(ByVal ruta As String) As String
-        Dim fichSalida As New StreamWriter(ruta, False, Encoding.GetEncoding(1252))
+        Dim fichSalida As StreamWriter
         Dim linea As String
         Dim coleccion As New ArrayList
         Dim tabla As DataTable
         Dim fila As DataRow
         Dim elemento As String
         Try
+            fichSalida = New StreamWriter(ruta, False, Encoding.GetEncoding(1252))
 
             For Each tabla In dsOrigen.Tables
                 If tablas.Contains(tabla.TableName) Then
@@ -123,9 +124,10 @@ Public Class Transformador
             For Each c In tablas.Item(tabla).campos
                 sResultado = ""
                 If c.tipo = TIPODATO.icIMPORTE Then
-                    ' Amounts become hundredths: 12.34 gives 1234.
-                    sResultado = CStr(Convert.ToDouble(fila(c.nombre)) * 100)
-                Else
+                    ' Amounts become whole hundredths: 12.34 gives 1234, 1.999 gives 200, and a missing
+                    ' amount gives 0.
+                    sResultado = CStr(Math.Round(Convert.ToDouble(IIf(IsDBNull(fila(c.nombre)), 0, fila(c.nombre))) * 100, MidpointRounding.AwayFromZero))
+                ElseIf Not IsDBNull(fila(c.nombre)) Then
                     sResultado = fila(c.nombre)
                 End If
                 'Validaje segun tipo
@@ -189,7 +191,7 @@ Public Class Transformador
 
     End Function
     Private Function CargaTxt(ByVal ruta As String) As String
-        Dim sFichAEntrada As New StreamReader(ruta)
+        Dim sFichAEntrada As StreamReader
         Dim s() As String
         Dim t As Tabla
         Dim c As Campo
@@ -198,6 +200,7 @@ Public Class Transformador
         Dim bFin As Boolean
         Dim vCaracteres As Int32
         Try
+            sFichAEntrada = New StreamReader(ruta)
             For i = 0 To tablas.Count - 1
                 tablas.Remove(1)
             Next
@@ -235,7 +238,7 @@ Public Class Transformador
         Catch ex As Exception
             Return ex.Message
         Finally
-            sFichAEntrada.Close()
+            If Not sFichAEntrada Is Nothing Then sFichAEntrada.Close()
             sFichAEntrada = Nothing
         End Try
         Return ""
