@@ -109,6 +109,20 @@ Public Class SolicitudesPruebas
         Assert.Empty(s.ObtenerDatosCriteriosValoracion(3).Tables(0).Rows)
     End Sub
 
+    <Fact>
+    Public Sub GuardaUnaAlegacionSinTocarLasDeOtrosProyectos()
+        Dim ruta As String = CrearBaseDatos("INSERT INTO PATCD_ALEGACIONES (ID_SOLICITUD, TX_PROYECTO, TX_ALEGACIONES) VALUES (3, 'Nave', 'a'), (3, 'Granja', 'b');")
+        Dim s As New DAL.Solicitudes()
+        Dim ds As BOL.dsAlegaciones = s.ObtenerAlegaciones(3)
+        ds.Tables(0).Select("TX_PROYECTO = 'Nave'")(0)("TX_ALEGACIONES") = "Cambiada"
+        Assert.True(s.GuardarAlegaciones(ds, 3), String.Join(" ", Mensajes))
+        Dim migracion As New DAL.Migracion(ruta, "92")
+        ds = migracion.ObtenerAlegaciones()
+        ds.Tables(0).Select("TX_PROYECTO = 'Granja'")(0)("TX_ALEGACIONES") = "Migrada"
+        Assert.True(migracion.GuardarAlegaciones(ds), String.Join(" ", Mensajes))
+        Assert.Equal({"Granja Migrada", "Nave Cambiada"}, s.ObtenerAlegaciones(3).Tables(0).Rows.Cast(Of DataRow).Select(Function(r) r("TX_PROYECTO") & " " & r("TX_ALEGACIONES")).OrderBy(Function(t) t))
+    End Sub
+
 End Class
 
 Public Class SolicitudesDocumentosPruebas

@@ -154,9 +154,9 @@ Partial Public Class Migracion
         ComInsert.Parameters.Add(New OleDbParameter("TX_ALEGACIONES", OleDbType.VarWChar, 0, "TX_ALEGACIONES"))
         ComInsert.Parameters.Add(New OleDbParameter("ID_EXPEDIENTE", OleDbType.VarWChar, 0, "ID_EXPEDIENTE"))
 
-        ' The row is located by its original ID_SOLICITUD alone.
+        ' The row is located by its original ID_SOLICITUD and TX_PROYECTO, the key the delete uses.
         ComUpdate.CommandText = "UPDATE PATCD_ALEGACIONES SET ID_SOLICITUD = ?, TX_PROYECTO = ?, CD_CONCEDIDA = ?, LG_ACEPTA = ?, TX_ALEGACIONES = ?, ID_EXPEDIENTE = ?" & _
-                                " WHERE (ID_SOLICITUD = ?) "
+                                " WHERE (ID_SOLICITUD = ?) AND (TX_PROYECTO = ?) "
         ComUpdate.Connection = conn
         ComUpdate.Parameters.Add(New OleDbParameter("ID_SOLICITUD", OleDbType.Integer, 0, "ID_SOLICITUD"))
         ComUpdate.Parameters.Add(New OleDbParameter("TX_PROYECTO", OleDbType.VarWChar, 0, "TX_PROYECTO"))
@@ -166,10 +166,11 @@ Partial Public Class Migracion
         ComUpdate.Parameters.Add(New OleDbParameter("ID_EXPEDIENTE", OleDbType.VarWChar, 0, "ID_EXPEDIENTE"))
         ComUpdate.Parameters.Add(New OleDbParameter("Original_ID_SOLICITUD", OleDbType.Integer, 0, ParameterDirection.Input, _
             False, CType(0, Byte), CType(0, Byte), "ID_SOLICITUD", DataRowVersion.Original, Nothing))
+        ComUpdate.Parameters.Add(New OleDbParameter("Original_TX_PROYECTO", OleDbType.VarWChar, 0, ParameterDirection.Input, _
+            False, CType(0, Byte), CType(0, Byte), "TX_PROYECTO", DataRowVersion.Original, Nothing))
 
-        ' Unlike the update, the delete also requires the original TX_PROYECTO to match. If that
-        ' text changed in the database after reading, nothing is deleted and the save reports a
-        ' concurrency error.
+        ' If the original TX_PROYECTO changed in the database after reading, nothing is deleted and
+        ' the save reports a concurrency error.
         ComDelete.CommandText = "DELETE FROM PATCD_ALEGACIONES WHERE (ID_SOLICITUD = ?) AND (TX_PROYECTO = ?) "
         ComDelete.Connection = conn
         ComDelete.Parameters.Add(New OleDbParameter("Original_ID_SOLICITUD", OleDbType.Integer, 0, ParameterDirection.Input, _

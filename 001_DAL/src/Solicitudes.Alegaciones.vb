@@ -214,7 +214,7 @@ Partial Public Class Solicitudes
         'Update
         cmdUp.CommandText = "UPDATE PATCD_ALEGACIONES SET ID_SOLICITUD = ?, TX_PROYECTO = ?, " & _
                                 "CD_CONCEDIDA = ?, LG_ACEPTA = ?, TX_ALEGACIONES = ?, ID_EXPEDIENTE = ? " & _
-                                "WHERE (ID_SOLICITUD = ?) "
+                                "WHERE (ID_SOLICITUD = ?) AND (TX_PROYECTO = ?) "
         cmdUp.Connection = conn
         cmdUp.Parameters.Add(New System.Data.OleDb.OleDbParameter("ID_SOLICITUD", OleDb.OleDbType.Integer, 0, "ID_SOLICITUD"))
         cmdUp.Parameters.Add(New System.Data.OleDb.OleDbParameter("TX_PROYECTO", OleDb.OleDbType.VarWChar, 0, "TX_PROYECTO"))
@@ -223,6 +223,7 @@ Partial Public Class Solicitudes
         cmdUp.Parameters.Add(New System.Data.OleDb.OleDbParameter("TX_ALEGACIONES", OleDb.OleDbType.VarWChar, 0, "TX_ALEGACIONES"))
         cmdUp.Parameters.Add(New System.Data.OleDb.OleDbParameter("ID_EXPEDIENTE", OleDb.OleDbType.VarWChar, 0, "ID_EXPEDIENTE"))
         cmdUp.Parameters.Add(New System.Data.OleDb.OleDbParameter("Original_ID_SOLICITUD", OleDb.OleDbType.Integer, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "ID_SOLICITUD", System.Data.DataRowVersion.Original, Nothing))
+        cmdUp.Parameters.Add(New System.Data.OleDb.OleDbParameter("Original_TX_PROYECTO", OleDb.OleDbType.VarWChar, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "TX_PROYECTO", System.Data.DataRowVersion.Original, Nothing))
 
         'Delete
         cmdDel.CommandText = "DELETE FROM PATCD_ALEGACIONES WHERE (ID_SOLICITUD = ?) AND " & _
