@@ -94,8 +94,8 @@ Partial Public Class SolicitudesPago
   End Sub
 
   ''' <summary>
-  ''' Any exception shows its message and is swallowed, and the method still returns dsGaia with
-  ''' only the tables completed up to that point. Callers get no other sign of failure.
+  ''' Any exception shows its message and is swallowed, and the method returns dsGaia with no
+  ''' tables instead of the part built before the failure.
   ''' </summary>
   Public Function ObtenerGeneracionSPCalidadGAIA(ByVal idSolicitudPago As Integer) As DataSet
     Dim ds As New DataSet
@@ -347,7 +347,7 @@ Partial Public Class SolicitudesPago
             rowNew("Proveedor") = ""
           End If
           ' Every CD_TIPO_PAGO must have a FORMA_PAGO entry. Otherwise drFormaPago(0) throws, and
-          ' the outer handler ends the build with no TRABAJOS or COMPARATIVA tables.
+          ' the outer handler returns no tables.
           Dim drFormaPago() As DataRow = ds.Tables("FORMA_PAGO").Select("D_VALOR=" & dr("CD_TIPO_PAGO"))
           rowNew("Desc forma de Pago") = drFormaPago(0)("D_DESC")
           .Rows.Add(rowNew)
@@ -433,6 +433,7 @@ Partial Public Class SolicitudesPago
 
     Catch ex As Exception
       MessageBox.Show(ex.Message)
+      dsGaia.Tables.Clear()
     End Try
 
     ' Only the record tables are returned, and the working set in ds is discarded.
