@@ -3,7 +3,11 @@ Imports Xunit
 
 Public Class TransformadorPruebas
 
-    Private Shared Function Convertir(ByVal xml As String, ByVal diseno As String) As String()
+    ''' <summary>
+    ''' A Transformador whose data and layout files, written in a new folder, hold xml and diseno,
+    ''' and whose output goes to salida.txt beside them.
+    ''' </summary>
+    Private Shared Function Preparar(ByVal xml As String, ByVal diseno As String) As Convertidor.Transformador
         Dim carpeta As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Directory.CreateDirectory(carpeta)
         File.WriteAllText(Path.Combine(carpeta, "datos.xml"), xml)
@@ -12,6 +16,11 @@ Public Class TransformadorPruebas
         t.rutaXML = Path.Combine(carpeta, "datos.xml")
         t.RutaXLS = Path.Combine(carpeta, "diseno.txt")
         t.RutaTXT = Path.Combine(carpeta, "salida.txt")
+        Return t
+    End Function
+
+    Private Shared Function Convertir(ByVal xml As String, ByVal diseno As String) As String()
+        Dim t As Convertidor.Transformador = Preparar(xml, diseno)
         Assert.Equal("", t.Ejecutar())
         Return File.ReadAllLines(t.RutaTXT, Text.Encoding.GetEncoding(1252))
     End Function
@@ -48,17 +57,13 @@ Public Class TransformadorPruebas
 
     <Fact>
     Public Sub EjecutarDevuelveElErrorDeUnaRutaQueNoSeAbre()
-        Dim carpeta As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-        Directory.CreateDirectory(carpeta)
-        File.WriteAllText(Path.Combine(carpeta, "datos.xml"), "<DATOS><CLIENTES><NOMBRE>Ana</NOMBRE></CLIENTES></DATOS>")
-        File.WriteAllText(Path.Combine(carpeta, "diseno.txt"), "CLIENTES" & vbTab & "Inicio" & vbCrLf & "NOMBRE" & vbTab & "1" & vbTab & "5" & vbTab & "nombre" & vbTab & "2" & vbCrLf & vbCrLf)
-        Dim t As New Convertidor.Transformador()
-        t.rutaXML = Path.Combine(carpeta, "datos.xml")
-        t.RutaXLS = Path.Combine(carpeta, "falta.txt")
-        t.RutaTXT = Path.Combine(carpeta, "salida.txt")
+        Dim t As Convertidor.Transformador = Preparar("<DATOS><CLIENTES><NOMBRE>Ana</NOMBRE></CLIENTES></DATOS>", _
+            "CLIENTES" & vbTab & "Inicio" & vbCrLf & "NOMBRE" & vbTab & "1" & vbTab & "5" & vbTab & "nombre" & vbTab & "2" & vbCrLf & vbCrLf)
+        Dim diseno As String = t.RutaXLS
+        t.RutaXLS = Path.Combine(Path.GetDirectoryName(diseno), "falta.txt")
         Assert.NotEqual("", t.Ejecutar())
-        t.RutaXLS = Path.Combine(carpeta, "diseno.txt")
-        t.RutaTXT = Path.Combine(carpeta, "falta", "salida.txt")
+        t.RutaXLS = diseno
+        t.RutaTXT = Path.Combine(Path.GetDirectoryName(diseno), "falta", "salida.txt")
         Assert.NotEqual("", t.Ejecutar())
     End Sub
 
@@ -76,14 +81,8 @@ Public Class TransformadorPruebas
 
     <Fact>
     Public Sub UnSegundoEjecutarRepiteLaSalidaYOmiteLasTablasSinDiseno()
-        Dim carpeta As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-        Directory.CreateDirectory(carpeta)
-        File.WriteAllText(Path.Combine(carpeta, "datos.xml"), "<DATOS><CLIENTES><NOMBRE>Ana</NOMBRE></CLIENTES><OTRA><X>1</X></OTRA></DATOS>")
-        File.WriteAllText(Path.Combine(carpeta, "diseno.txt"), "CLIENTES" & vbTab & "Inicio" & vbCrLf & "NOMBRE" & vbTab & "1" & vbTab & "5" & vbTab & "nombre" & vbTab & "2" & vbCrLf & vbCrLf)
-        Dim t As New Convertidor.Transformador()
-        t.rutaXML = Path.Combine(carpeta, "datos.xml")
-        t.RutaXLS = Path.Combine(carpeta, "diseno.txt")
-        t.RutaTXT = Path.Combine(carpeta, "salida.txt")
+        Dim t As Convertidor.Transformador = Preparar("<DATOS><CLIENTES><NOMBRE>Ana</NOMBRE></CLIENTES><OTRA><X>1</X></OTRA></DATOS>", _
+            "CLIENTES" & vbTab & "Inicio" & vbCrLf & "NOMBRE" & vbTab & "1" & vbTab & "5" & vbTab & "nombre" & vbTab & "2" & vbCrLf & vbCrLf)
         For vez As Integer = 1 To 2
             Assert.Equal("", t.Ejecutar())
             Assert.Equal(New String() {"Ana  "}, File.ReadAllLines(t.RutaTXT))
